@@ -1,0 +1,61 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+
+namespace Support
+{
+    /// <summary>
+    /// Runs a user action and answers the modal windows it opens, as a user would, recording what
+    /// each message box said.
+    /// </summary>
+    public static class Desktop
+    {
+        static readonly FieldInfo MessageText = typeof(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)
+            .GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
+
+        /// <summary>
+        /// Runs action; every modal window it opens is handed to answer (message boxes also get
+        /// their text recorded). Returns the texts of the message boxes in order.
+        /// </summary>
+        public static List<string> Run(Action action, Action<Form> answer = null)
+        {
+            var seen = new HashSet<Form>();
+            var said = new List<string>();
+            var timer = new Timer { Interval = 50 };
+            timer.Tick += (s, e) =>
+            {
+                foreach (Form form in Application.OpenForms.Cast<Form>().ToList())
+                {
+                    if (!form.Modal || !form.Visible || seen.Contains(form))
+                        continue;
+                    seen.Add(form);
+                    if (form.GetType().DeclaringType == typeof(MessageBox))
+                        said.Add((string)MessageText.GetValue(form));
+                    if (answer != null)
+                        answer(form);
+                    else
+                        form.DialogResult = form.GetType().DeclaringType == typeof(MessageBox) ? DialogResult.OK : DialogResult.Cancel;
+                }
+            };
+            timer.Start();
+            try
+            {
+                action();
+            }
+            finally
+            {
+                timer.Dispose();
+            }
+            return said;
+        }
+
+        /// <summary>Lets the forms handle what is queued for them.</summary>
+        public static void Settle()
+        {
+            for (int i = 0; i < 5; i++)
+                Application.DoEvents();
+        }
+    }
+}
