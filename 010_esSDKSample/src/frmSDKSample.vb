@@ -228,7 +228,7 @@ Public Class frmSDKSample
 
         ' The bitmap is the size of the outer window, but only the client area is copied from its
         ' top-left corner, so the rest of the bitmap stays unpainted.
-        BitBlt(hDestDC, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, hSourceDC, 0, 0, SRCCOPY)
+        DrawToBitmap(memImage, New Rectangle(0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height))
 
         ' Free GDI resources.
         gSource.ReleaseHdc(hSourceDC)
@@ -421,7 +421,7 @@ Public Class frmSDKSample
 
     End Sub
 
-    Private Sub VeldaTix1_OnFirstTouch()
+    Private Sub VeldaTix1_OnFirstTouch(ByVal sender As Object, ByVal e As System.EventArgs) Handles VeldaTix1.OnFirstTouch
 
 
         lblft1.Text = "Scribbling started..."

@@ -1,5 +1,7 @@
-// Stand-in for the signature pad hardware: whether one is connected, and which.
+// Stand-in for the signature pad hardware: whether one is connected, which pads are known, and
+// Windows paths read as this machine's.
 using System;
+using System.IO;
 
 namespace Devices
 {
@@ -8,10 +10,23 @@ namespace Devices
         /// <summary>The ePadInk USB pad's device-class id.</summary>
         public const string DeviceId = "{98C174D3-6D2A-4509-96DB-D5B34FA7A561}";
 
+        /// <summary>The pads the stand-ins know: device-class id and name.</summary>
+        public static readonly string[,] Known =
+        {
+            { DeviceId, "ePadInk - USB" },
+            { "{4576EFF9-705A-4D07-9567-3FDD4EF21D73}", "ePadLS" },
+        };
+
         /// <summary>A pad is connected unless EPAD_CONNECTED=0.</summary>
         public static bool Connected
         {
             get { return Environment.GetEnvironmentVariable("EPAD_CONNECTED") != "0"; }
+        }
+
+        /// <summary>A path the programs build with backslashes, as a path of this machine.</summary>
+        public static string LocalPath(string path)
+        {
+            return path == null ? null : path.Replace('\\', Path.DirectorySeparatorChar);
         }
     }
 }

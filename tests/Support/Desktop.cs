@@ -16,8 +16,8 @@ namespace Support
             .GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
 
         /// <summary>
-        /// Runs action; every modal window it opens is handed to answer (message boxes also get
-        /// their text recorded). Returns the texts of the message boxes in order.
+        /// Runs action; message boxes it opens are recorded and closed with OK, any other modal
+        /// window is handed to answer (none: closed with Cancel). Returns the messages in order.
         /// </summary>
         public static List<string> Run(Action action, Action<Form> answer = null)
         {
@@ -32,11 +32,14 @@ namespace Support
                         continue;
                     seen.Add(form);
                     if (form.GetType().DeclaringType == typeof(MessageBox))
+                    {
                         said.Add((string)MessageText.GetValue(form));
-                    if (answer != null)
+                        form.DialogResult = DialogResult.OK;
+                    }
+                    else if (answer != null)
                         answer(form);
                     else
-                        form.DialogResult = form.GetType().DeclaringType == typeof(MessageBox) ? DialogResult.OK : DialogResult.Cancel;
+                        form.DialogResult = DialogResult.Cancel;
                 }
             };
             timer.Start();
