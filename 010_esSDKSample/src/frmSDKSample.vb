@@ -196,10 +196,6 @@ Public Class frmSDKSample
         ' This prints the captured form image on a single page.
         Dim g As Graphics = e.Graphics
         g.DrawImage(memImage, 0, 0)
-        ' The bitmap is disposed after one page, so every print needs a fresh BuildFormImage call
-        ' first, as cmdPrint_Click makes.
-        memImage.Dispose()
-        g.Dispose()
         '        Set e.HasMorePages to True if there is more data to print
         e.HasMorePages = False
     End Sub
@@ -228,7 +224,7 @@ Public Class frmSDKSample
 
         ' The bitmap is the size of the outer window, but only the client area is copied from its
         ' top-left corner, so the rest of the bitmap stays unpainted.
-        DrawToBitmap(memImage, New Rectangle(0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height))
+        Graphics.FromImage(memImage).CopyFromScreen(PointToScreen(Point.Empty), Point.Empty, Me.ClientRectangle.Size)
 
         ' Free GDI resources.
         gSource.ReleaseHdc(hSourceDC)

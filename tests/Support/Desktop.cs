@@ -54,6 +54,20 @@ namespace Support
             return said;
         }
 
+        /// <summary>Clicks the button with that caption in the window.</summary>
+        public static void Press(Control window, string caption)
+        {
+            foreach (Control c in window.Controls)
+            {
+                if (c is Button && c.Text == caption)
+                {
+                    ((Button)c).PerformClick();
+                    return;
+                }
+                Press(c, caption);
+            }
+        }
+
         /// <summary>Lets the forms handle what is queued for them.</summary>
         public static void Settle()
         {

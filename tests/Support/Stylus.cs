@@ -43,7 +43,7 @@ namespace Support
         public static void Sign(Form dialog, string button = "OK")
         {
             Scribble(Find(dialog, "Ink"));
-            ((Button)Find(dialog, button)).PerformClick();
+            Desktop.Press(dialog, button);
         }
     }
 }

@@ -162,6 +162,19 @@ Public Class SDKSampleTests
 	End Sub
 
 	<Fact>
+	Public Sub PrintMakesAPdfOfTheForm()
+		Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+		Dim before = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
+		Desktop.Run(Sub() form.cmdPrint.PerformClick(), Sub(dialog) Desktop.Press(dialog, "OK"))
+		Dim waited = 0
+		While (Not Directory.Exists(pdfs) OrElse Directory.GetFiles(pdfs).Length = before) AndAlso waited < 30000
+			Threading.Thread.Sleep(500)
+			waited += 500
+		End While
+		Assert.True(Directory.GetFiles(pdfs).Length > before, "no PDF printed in " & pdfs)
+	End Sub
+
+	<Fact>
 	Public Sub ClearAllWipesTheSignatureAndTheFields()
 		form.txtSignerName.Text = "Ann Lee"
 		form.cmdSignerDetails.PerformClick()
