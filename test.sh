@@ -3,7 +3,10 @@
 set -e
 cd "$(dirname "$0")"
 dotnet build SignaturePads.sln
-packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
 export MONO_IOMAP=all
-mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-  tests/CSharpTests/bin/Debug/net48/CSharpTests.dll tests/VBTests/bin/Debug/net48/VBTests.dll -noshadow
+status=0
+for tests in CSharpTests VBTests; do
+  folder=tests/$tests/bin/Debug/net48
+  timeout 1200 mono $folder/xunit.console.exe $folder/$tests.dll -noshadow || status=1
+done
+exit $status

@@ -872,7 +872,7 @@ namespace ePadInk_HotelApp_CSharp
                         // The image is requested at the picture box size, for example 170 x 60, so
                         // it fits the box without scaling.
                         Pad1.GetImage(Application.StartupPath + @"\paper.bmp", pbPaper.Width, pbPaper.Height);  
-                        bmpPaper = new Bitmap(Application.StartupPath + @"\paper.bmp");
+                        bmpPaper = new Bitmap(Path.Combine(Application.StartupPath, "paper.bmp"));
                         pbPaper.Image = (Bitmap)bmpPaper;
                         pbPaper.Update();
 
@@ -886,7 +886,7 @@ namespace ePadInk_HotelApp_CSharp
                         break;
                     case Q3:
                         Pad1.GetImage(Application.StartupPath + @"\Q3.bmp", pbNationality.Width, pbNationality.Height);  
-                        bmpQ3 = new Bitmap(Application.StartupPath + @"\Q3.bmp");
+                        bmpQ3 = new Bitmap(Path.Combine(Application.StartupPath, "Q3.bmp"));
                         pbNationality.Image = (Bitmap)bmpQ3;
                         pbNationality.Update();
 
@@ -898,7 +898,7 @@ namespace ePadInk_HotelApp_CSharp
                         break;
                     case Q4:
                         Pad1.GetImage(Application.StartupPath + @"\Q4.bmp", pbCarReg.Width, pbCarReg.Height);  
-                        bmpQ4 = new Bitmap(Application.StartupPath + @"\Q4.bmp");
+                        bmpQ4 = new Bitmap(Path.Combine(Application.StartupPath, "Q4.bmp"));
                         pbCarReg.Image = (Bitmap)bmpQ4;
                         pbCarReg.Update();
 

@@ -219,6 +219,9 @@ namespace EPADINKCTRLLib
         BT_PREV_NEXT_CLEAR = 8,
         BT_ACCEPT_DECLINE = 9,
         BT_NONE = 10,
+        btnDoneOK = 11,
+        btnNext = BT_NEXT,
+        btnPrev = BT_PREV_NEXT,
     }
     public enum FontNameS
     {
@@ -235,6 +238,8 @@ namespace EPADINKCTRLLib
         FS_SMALL = 0,
         FS_MEDIUM = 1,
         FS_LARGE = 2,
+        fSmall = FS_SMALL,
+        fMedium = FS_MEDIUM,
     }
 
     /// <summary>
@@ -290,6 +295,16 @@ namespace EPADINKCTRLLib
             [In, MarshalAs(UnmanagedType.BStr)] string disptext,
             [In, ComAliasName("EPADINKCTRLLib.FontSize")] FontSize fsize,
             [In] int ScreenID);
+        [DispId(6)]
+        State Light { set; }
+        [DispId(9)]
+        short PenWidth { get; set; }
+        [DispId(13)]
+        _TextAlignment TextAlignment { set; }
+        [DispId(14)]
+        FontNameS FontName { get; set; }
+        [DispId(15)]
+        int ShowCloseButton { set; }
     }
 
     /// <summary>
@@ -342,12 +357,25 @@ namespace EPADINKCTRLLib
             [In, MarshalAs(UnmanagedType.BStr)] string disptext,
             [In, ComAliasName("EPADINKCTRLLib.FontSize")] FontSize fsize,
             [In] int ScreenID);
+        [DispId(6)]
+        public virtual extern State Light { set; }
+        [DispId(9)]
+        public virtual extern short PenWidth { get; set; }
+        [DispId(13)]
+        public virtual extern _TextAlignment TextAlignment { set; }
+        [DispId(14)]
+        public virtual extern FontNameS FontName { get; set; }
+        [DispId(15)]
+        public virtual extern int ShowCloseButton { set; }
+        public virtual extern event _IPadEvents_OnHandleDataEventHandler OnHandleData;
+        public virtual extern event _IPadEvents_OnPenMoveEventHandler OnPenMove;
     }
     [Guid("AF70CD1D-EA03-44EF-B524-FFE68CFAEE11")]
     public enum ScreenType
     {
         ST_TEXTONLY = 0,
         ST_INPUT = 1,
+        scrNew = ST_TEXTONLY,
     }
     [Guid("547ED3A5-8947-431D-B7B3-490737954DEF")]
     public enum State
@@ -355,6 +383,12 @@ namespace EPADINKCTRLLib
         S_OFF = 0,
         S_ON = 1,
         S_AUTO = 2,
+        STATE_ON = S_ON,
+        STATE_OFF = S_OFF,
+        LIGHTON = S_ON,
+        LIGHTOFF = S_OFF,
+        On = S_ON,
+        Off = S_OFF,
     }
     public enum _ButType
     {
@@ -369,6 +403,7 @@ namespace EPADINKCTRLLib
         BT_PREV_NEXT_CLEAR = 8,
         BT_ACCEPT_DECLINE = 9,
         BT_NONE = 10,
+        btnDoneOK = 11,
     }
     public enum _FSize
     {

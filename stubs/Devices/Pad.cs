@@ -1,5 +1,5 @@
 // Stand-in for the signature pad hardware: whether one is connected, which pads are known, and
-// Windows paths read as this machine's.
+// Windows paths of images read as this machine's.
 using System;
 using System.IO;
 
@@ -23,7 +23,10 @@ namespace Devices
             get { return Environment.GetEnvironmentVariable("EPAD_CONNECTED") != "0"; }
         }
 
-        /// <summary>A path the programs build with backslashes, as a path of this machine.</summary>
+        /// <summary>
+        /// A path the programs build with backslashes, as a path of this machine, for GDI+, which
+        /// MONO_IOMAP does not map when it opens an image by name.
+        /// </summary>
         public static string LocalPath(string path)
         {
             return path == null ? null : path.Replace('\\', Path.DirectorySeparatorChar);

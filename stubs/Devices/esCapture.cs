@@ -151,7 +151,7 @@ namespace Devices
 
         public void SetBkImage(string fileName, int leftX, int topY, int rightX, int bottomY)
         {
-            backgroundFile = File.Exists(Pad.LocalPath(fileName)) ? fileName : null;
+            backgroundFile = File.Exists(fileName) ? fileName : null;
             backgroundRegion = Rectangle.FromLTRB(leftX, topY, rightX, bottomY);
         }
 
@@ -233,7 +233,7 @@ namespace Devices
         {
             string content = hashData ?? "";
             if (HashType == HASHINGTYPE.Custom && hashFolder != null)
-                foreach (string file in Directory.GetFiles(Pad.LocalPath(hashFolder), string.IsNullOrEmpty(hashWildCard) ? "*" : hashWildCard).OrderBy(f => f))
+                foreach (string file in Directory.GetFiles(hashFolder, string.IsNullOrEmpty(hashWildCard) ? "*" : hashWildCard).OrderBy(f => f))
                     if (string.IsNullOrEmpty(hashExclude) || !file.EndsWith(hashExclude, StringComparison.OrdinalIgnoreCase))
                         content += Convert.ToBase64String(File.ReadAllBytes(file));
             return ESutil.MD5(content);
@@ -319,7 +319,7 @@ namespace Devices
 
         public void SaveToFile(string fileName, int nWidth, int nHeight, FILETYPE fILETYPE, int imageQuality, int gifTransparency)
         {
-            using (var file = File.Create(Pad.LocalPath(fileName)))
+            using (var file = File.Create(fileName))
                 Save(file, nWidth, nHeight, fILETYPE, imageQuality);
         }
 
@@ -339,7 +339,7 @@ namespace Devices
         {
             try
             {
-                File.WriteAllBytes(Pad.LocalPath(filePath), Convert.FromBase64String(imageStr));
+                File.WriteAllBytes(filePath, Convert.FromBase64String(imageStr));
                 return 0;
             }
             catch (Exception)
@@ -350,7 +350,7 @@ namespace Devices
 
         public void GenerateImageFromBinary(ref Array imageData, string fileName)
         {
-            File.WriteAllBytes(Pad.LocalPath(fileName), (byte[])imageData);
+            File.WriteAllBytes(fileName, (byte[])imageData);
         }
 
         public void setePadDevice(string classID)

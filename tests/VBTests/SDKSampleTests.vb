@@ -150,14 +150,7 @@ Public Class SDKSampleTests
 		Dim png = Path.GetTempFileName()
 		form.VeldaTix1.SaveToFile(png, 200, 100, eSign3.FILETYPE.BMP)
 		Using image As New Bitmap(png)
-			Dim red = 0
-			For x = 0 To image.Width - 1
-				For y = 0 To image.Height - 1
-					Dim c = image.GetPixel(x, y)
-					If c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60 Then red += 1
-				Next
-			Next
-			Assert.True(red > 100, red & " red pixels")
+			Assert.True(Pixels.Count(image, Function(c) c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60) > 100, "no red ink")
 		End Using
 	End Sub
 
