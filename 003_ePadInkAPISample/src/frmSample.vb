@@ -35,8 +35,7 @@ Friend Class frmSample
         If IsConOpened Then ' Verifying Whether the Device is Connected or not. 
           Pad1.Light = 1
 
-          ' The combo index is passed as text, not the item name: index 1 gives "1".
-          Pad1.Font = VB6.FontChangeName(Pad1.Font, CStr(cmbfn1.SelectedIndex))
+          Pad1.FontName = cmbfn1.SelectedIndex
           ' Indexes, not item text, reach the pad, so reordering a list's items changes what is
           ' sent.
           Pad1.TextAlignment = cmbta1.SelectedIndex
@@ -107,7 +106,7 @@ Friend Class frmSample
             If IsConOpened Then
               Pad1.Light = 1
 
-              Pad1.Font = VB6.FontChangeName(Pad1.Font, CStr(cmbfn2.SelectedIndex))
+              Pad1.FontName = cmbfn2.SelectedIndex
               Pad1.TextAlignment = cmbta2.SelectedIndex
               Pad1.SetInkRgn(0, 0, 0, 0)
               ' Screen id 1002 is what triggers the image grab and signature capture.

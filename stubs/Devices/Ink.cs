@@ -78,6 +78,8 @@ namespace Devices
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);
+            if (Inking && !InkRegion.IsEmpty)
+                e.Graphics.DrawRectangle(Pens.Silver, InkRegion);
             using (var pen = new Pen(PenColor, PenWidth) { StartCap = LineCap.Round, EndCap = LineCap.Round, LineJoin = LineJoin.Round })
                 DrawStrokes(e.Graphics, Strokes, pen, p => p);
         }

@@ -36,7 +36,7 @@ namespace CSharpTests
 
         static PadWindow Pad
         {
-            get { return Application.OpenForms.OfType<PadWindow>().Single(); }
+            get { return Stylus.Pad; }
         }
 
         static void Tap(Point p)

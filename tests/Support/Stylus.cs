@@ -1,6 +1,8 @@
 using System.Drawing;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
+using Devices;
 
 namespace Support
 {
@@ -31,6 +33,26 @@ namespace Support
         {
             int w = control.ClientSize.Width, h = control.ClientSize.Height;
             Stroke(control, new Point(w / 5, h / 2), new Point(w * 2 / 5, h / 3), new Point(w * 3 / 5, h * 2 / 3), new Point(w * 4 / 5, h / 2));
+        }
+
+        /// <summary>The pad window the stand-in pads show.</summary>
+        public static PadWindow Pad
+        {
+            get { return Application.OpenForms.OfType<PadWindow>().Single(); }
+        }
+
+        /// <summary>Taps the pad screen's button of that caption.</summary>
+        public static void TapPad(string caption)
+        {
+            Rectangle button = Pad.Buttons[caption];
+            Tap(Pad.Screen, button.X + button.Width / 2, button.Y + button.Height / 2);
+        }
+
+        /// <summary>Writes across the pad's ink region.</summary>
+        public static void WriteOnPad()
+        {
+            Rectangle r = Pad.Screen.InkRegion;
+            Stroke(Pad.Screen, new Point(r.Left + 10, r.Top + 10), new Point(r.Left + r.Width / 2, r.Bottom - 10), new Point(r.Right - 10, r.Top + 10));
         }
 
         /// <summary>The control of that name inside the form.</summary>
