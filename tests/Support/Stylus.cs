@@ -1,3 +1,4 @@
+using System;
 using System.Drawing;
 using System.Linq;
 using System.Reflection;
@@ -21,6 +22,11 @@ namespace Support
             foreach (Point p in points)
                 Mouse(control, "OnMouseMove", p);
             Mouse(control, "OnMouseUp", points[points.Length - 1]);
+        }
+
+        public static void DoubleClick(Control control)
+        {
+            typeof(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(control, new object[] { EventArgs.Empty });
         }
 
         public static void Tap(Control control, int x, int y)
