@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Text
-Imports System.Data.OleDb
+Imports OleDb
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 Friend Class frmSample
@@ -66,31 +66,10 @@ Friend Class frmSample
         End If
     End Sub
     Private Function BrowseFolder(ByRef TitleMessage As String) As String
-        Dim lpIDList As Long
-        Dim udtBrowseInfo As BrowseInfo
-        Dim sBuf As String
-
-        udtBrowseInfo.hWndOwner = Me.Handle.ToInt32
-        ' Appending an empty string leaves the title unchanged, and lstrcat's return value, the
-        ' address of the first string, is stored as the title pointer.
-        udtBrowseInfo.lpszTitle = lstrcat(TitleMessage, "")
-        udtBrowseInfo.ulFlags = &H50
-
-        lpIDList = SHBrowseForFolder(udtBrowseInfo)
-
-        ' A non-zero item list means a folder was chosen; zero means the dialog was cancelled.
-        If lpIDList Then
-            ' Buffer length matches MAX_PATH.
-            sBuf = Space(255)
-            SHGetPathFromIDList(lpIDList, sBuf)
-            ' The API writes a null-terminated path, so everything from the first Chr(0) on is
-            ' dropped. A 6-character path with its null at position 7 gives Left(sBuf, 6).
-            sBuf = Strings.Left(sBuf, InStr(sBuf, Chr(0)) - 1)
-            BrowseFolder = sBuf
-        Else
-            BrowseFolder = vbNullString
-            Exit Function
-        End If
+        Using dialog As New FolderBrowserDialog With {.Description = TitleMessage}
+            If dialog.ShowDialog(Me) = DialogResult.OK Then Return dialog.SelectedPath
+        End Using
+        Return vbNullString
     End Function
     Private Sub cmdClearAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClearAll.Click
         Clear_ALL()
