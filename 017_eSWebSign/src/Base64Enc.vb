@@ -2,13 +2,13 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 Module Base64Enc
     Declare Function MD5_Create Lib "ESutil.dll" () As Integer
-    Declare Sub MD5_Update Lib "ESutil.dll" (ByVal context As Integer, ByRef Data() As Byte, ByVal DataLen As Integer)
-    Declare Sub MD5_Final Lib "ESutil.dll" (ByRef MD5Digest() As Byte, ByVal context As Integer)
+    Declare Sub MD5_Update Lib "ESutil.dll" (ByVal context As Integer, ByVal Data() As Byte, ByVal DataLen As Integer)
+    Declare Sub MD5_Final Lib "ESutil.dll" (ByVal MD5Digest() As Byte, ByVal context As Integer)
     Declare Sub MD5_Reset Lib "ESutil.dll" (ByVal context As Integer)
     Declare Sub MD5_Destroy Lib "ESutil.dll" (ByVal context As Integer)
     Declare Sub CopyMemory Lib "kernel32" Alias "RtlMoveMemory" (ByRef lpvDest() As Byte, ByRef lpvSource() As Byte, ByVal cbCopy As Integer)
-    Declare Sub Encrypt Lib "ESutil.dll" (ByRef Key As Byte, ByVal kl As Integer, ByRef Data() As Byte, ByVal nb As Integer)
-    Declare Sub Decrypt Lib "ESutil.dll" (ByRef Key As Byte, ByVal kl As Integer, ByRef Data() As Byte, ByVal nb As Integer)
+    Declare Sub Encrypt Lib "ESutil.dll" (ByRef Key As Byte, ByVal kl As Integer, ByVal Data() As Byte, ByVal nb As Integer)
+    Declare Sub Decrypt Lib "ESutil.dll" (ByRef Key As Byte, ByVal kl As Integer, ByVal Data() As Byte, ByVal nb As Integer)
     Private Base64Index(64) As String
     Function GetBase64String(ByRef TheseBytes() As Byte) As String
         Dim i As Integer, NumBytes As Integer
