@@ -1,0 +1,1 @@
+<%@ Application CodeBehind="Global.asax.vb" Inherits="esSDKSample.Global" Language="C#" %>
