@@ -270,6 +270,60 @@ namespace ePadLSActiveXLib {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(22)]
         void SendSettings(bool Persistent);
+        
+        [DispId(1)]
+        lsBitmapCollection Bitmaps { get; set; }
+        
+        [DispId(2)]
+        lsEncryptionType CurrentEncryptionMode { get; set; }
+        
+        [DispId(3)]
+        lsDataRange DataRange { get; set; }
+        
+        [DispId(4)]
+        lsDataRate DataRateIndex { get; set; }
+        
+        [DispId(5)]
+        lsEncryptionType EncryptionType { get; set; }
+        
+        [DispId(7)]
+        lsInkRegion InkRegion { get; set; }
+        
+        [DispId(8)]
+        lsKeyboard KeyboardWidget { get; set; }
+        
+        [DispId(10)]
+        lsDisplay PadDisplay { get; set; }
+        
+        [DispId(11)]
+        lsPinpad PinpadWidget { get; set; }
+        
+        [DispId(12)]
+        bool PressureEnabled { get; set; }
+        
+        [DispId(13)]
+        string SerialNumber { get; set; }
+        
+        [DispId(14)]
+        lsTouchscreenType TouchscreenType { get; set; }
+        
+        [DispId(15)]
+        lsWidgetContainer WidgetContainer { get; set; }
+        
+        [DispId(23)]
+        string FWVersion { get; set; }
+        
+        [DispId(24)]
+        lsOpMode Mode { get; set; }
+        
+        [DispId(25)]
+        string PICFWVersion { get; set; }
+        
+        [DispId(26)]
+        lsUserFonts UserFonts { get; set; }
+        
+        [DispId(27)]
+        IEFSF IEFSF { get; set; }
     }
     
     [ComImport()]
@@ -339,6 +393,70 @@ namespace ePadLSActiveXLib {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(22)]
         public virtual extern void SendSettings(bool Persistent);
+        
+        [DispId(1)]
+        public virtual extern lsBitmapCollection Bitmaps { get; set; }
+        
+        [DispId(2)]
+        public virtual extern lsEncryptionType CurrentEncryptionMode { get; set; }
+        
+        [DispId(3)]
+        public virtual extern lsDataRange DataRange { get; set; }
+        
+        [DispId(4)]
+        public virtual extern lsDataRate DataRateIndex { get; set; }
+        
+        [DispId(5)]
+        public virtual extern lsEncryptionType EncryptionType { get; set; }
+        
+        [DispId(7)]
+        public virtual extern lsInkRegion InkRegion { get; set; }
+        
+        [DispId(8)]
+        public virtual extern lsKeyboard KeyboardWidget { get; set; }
+        
+        [DispId(10)]
+        public virtual extern lsDisplay PadDisplay { get; set; }
+        
+        [DispId(11)]
+        public virtual extern lsPinpad PinpadWidget { get; set; }
+        
+        [DispId(12)]
+        public virtual extern bool PressureEnabled { get; set; }
+        
+        [DispId(13)]
+        public virtual extern string SerialNumber { get; set; }
+        
+        [DispId(14)]
+        public virtual extern lsTouchscreenType TouchscreenType { get; set; }
+        
+        [DispId(15)]
+        public virtual extern lsWidgetContainer WidgetContainer { get; set; }
+        
+        [DispId(23)]
+        public virtual extern string FWVersion { get; set; }
+        
+        [DispId(24)]
+        public virtual extern lsOpMode Mode { get; set; }
+        
+        [DispId(25)]
+        public virtual extern string PICFWVersion { get; set; }
+        
+        [DispId(26)]
+        public virtual extern lsUserFonts UserFonts { get; set; }
+        
+        [DispId(27)]
+        public virtual extern IEFSF IEFSF { get; set; }
+        
+        public virtual extern event _DePadLSActiveXEvents_FirePadDataEventHandler FirePadData;
+        
+        public virtual extern event _DePadLSActiveXEvents_WidgetCheckEventHandler WidgetCheck;
+        
+        public virtual extern event _DePadLSActiveXEvents_WidgetPressEventHandler WidgetPress;
+        
+        public virtual extern event _DePadLSActiveXEvents_KeyboardOutputEventHandler KeyboardOutput;
+        
+        public virtual extern event _DePadLSActiveXEvents_PinpadOutputEventHandler PinpadOutput;
     }
     
     /// <summary>

@@ -3,33 +3,6 @@ using System.Runtime.InteropServices;
 
 namespace ePadLSActiveXLib;
 
-/// <summary>
-/// The Guid, ComImport and DispId values must match the control's type library. Changing any of
-/// them breaks binding to the registered ActiveX object.
-/// </summary>
-[Guid("43DA4078-BC81-408A-9F9A-F0C4AE1AB4C5")]
-[ClassInterface(ClassInterfaceType.None)]
-[ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
-public class lsBitmapClass : IlsBitmap, lsBitmap
-{
-  // Methods
-  [DispId(7), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-  public virtual extern void Show();
-
-  [DispId(8), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-  public virtual extern void Hide();
-
-  /// <summary>
-  /// The colour is passed as an lsColor interface, not an lsColorName value. Coordinates are
-  /// 16-bit, so each must fit in -32768..32767.
-  /// </summary>
-  [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(10)]
-  public virtual extern void DrawLine([MarshalAs(UnmanagedType.Interface)] lsColor LineColor, byte Width, short xStart, short yStart, short xEnd, short yEnd);
-
-  [DispId(11), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-  public virtual extern void Move(short Top, short Left);
-}
-
 [ClassInterface(ClassInterfaceType.None), Guid("76C58D1C-F91C-4355-86D1-AC3D4B70CAC1")]
 [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class lsBitmapCollectionClass : IlsBitmapCollection, lsBitmapCollection
@@ -43,6 +16,9 @@ public class lsBitmapCollectionClass : IlsBitmapCollection, lsBitmapCollection
 
   [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(3)]
   public virtual extern void LoadDefault([MarshalAs(UnmanagedType.BStr)] string ImagePath);
+
+  [DispId(0)]
+  public virtual extern lsBitmap this[byte position] { get; }
 }
 
 [Guid("D26B39C7-24FA-4F7B-8950-F5B59C4E421E")]
@@ -104,6 +80,13 @@ public class lsInkRegionClass : IlsInkRegion, lsInkRegion
   // Methods
   [DispId(9), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
   public virtual extern void Clear();
+
+  public virtual extern bool Enabled { get; set; }
+  public virtual extern bool ShowInkTrails { get; set; }
+  public virtual extern short Height { get; set; }
+  public virtual extern short Width { get; set; }
+  public virtual extern short Left { get; set; }
+  public virtual extern short Top { get; set; }
 }
 
 [Guid("F58764B1-C498-4F8E-BADE-B286D5C940CF")]
@@ -114,6 +97,10 @@ public class lsKeyboardClass : IlsKeyboard, lsKeyboard
   // Methods
   [DispId(8), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
   public virtual extern lsResult Show(bool Asynchronous);
+
+  public virtual extern string Caption { get; set; }
+  public virtual extern string AcceptButtonCaption { get; set; }
+  public virtual extern short MaxLength { get; set; }
 }
 
 [Guid("DADDA827-6E0C-465F-B7C4-539024E24C77")]
@@ -134,6 +121,10 @@ public class lsPinpadClass : IlsPinpad, lsPinpad
   // Methods
   [DispId(9), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
   public virtual extern lsResult Show(bool Asynchronous);
+
+  public virtual extern string Caption { get; set; }
+  public virtual extern string AcceptButtonCaption { get; set; }
+  public virtual extern short MaxLength { get; set; }
 }
 
 [Guid("A642BCE8-8FE3-4DE1-9F16-36DC8C632CED")]
@@ -223,6 +214,8 @@ public class lsWidgetContainerClass : IlsWidgetContainer, lsWidgetContainer
 
   [DispId(3), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
   public virtual extern void Destroy();
+
+  public virtual extern lsWidgetCollection Widgets { get; }
 }
 
 [Guid("78969F9F-84B9-4928-A553-EAB2A0948E75")]
@@ -232,5 +225,8 @@ public enum lsWidgetType
   lswidgButton = 1,
   lswidgCheckBox = 2,
   lswidgRadioButton = 3,
-  lswidgTextBox = 4
+  lswidgTextBox = 4,
+  lsWidgetTypeButton = lswidgButton,
+  lsWidgetTypeRadio = lswidgRadioButton,
+  lsWidgetTypeHTML = 5
 }

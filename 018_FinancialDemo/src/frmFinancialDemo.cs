@@ -750,7 +750,8 @@ namespace FinancialDemo
                 }
             }
 
-            // Starts the slideshow thread by a direct call.
+            // Starts the slideshow thread by a direct call, from the first slide.
+            CurImage = 1;
             tmrCycleSlicks_Timer();
 
             // The ink region takes pen input with trails hidden, so pen contact leaves no ink over
@@ -767,10 +768,9 @@ namespace FinancialDemo
         /// itself. Once per second, x and CurImage advance together. When CurImage passes the image
         /// count, both wrap: CurImage goes to 1 and x to 0, and the loop increment then brings x
         /// back to 1. With three images and CurImage at 1, the pad shows bitmaps 1, 2, 3, 1, 2 and
-        /// so on, one per second, until the thread is aborted. If CurImage starts higher, x lags
-        /// behind it and nothing is shown until the wrap. For example, with three images and
-        /// CurImage at 2, the pad shows nothing for two seconds and then restarts at bitmap 1. With
-        /// no images the loop body never runs and the thread ends at once.
+        /// so on, one per second, until the thread is aborted. LoadStaticImages sets CurImage to 1
+        /// before it starts the thread. With no images the loop body never runs and the thread
+        /// ends at once.
         /// </summary>
         public void ThreadSlicks()
         {
