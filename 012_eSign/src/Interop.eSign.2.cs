@@ -10,7 +10,7 @@ namespace eSign {
     [System.Runtime.InteropServices.TypeLibType((short)34)]
     [System.Runtime.InteropServices.ClassInterface((short)0)]
     [System.Runtime.InteropServices.ComSourceInterfaces("eSign.__eSignControl\0\0")]
-    public class eSignControlClass : _eSignControl, eSignControl, __eSignControl_Event, eSignControl___v5, eSignControl___v6, eSignControl___v7, IGrabber 
+    public partial class eSignControlClass : _eSignControl, eSignControl, __eSignControl_Event, eSignControl___v5, eSignControl___v6, eSignControl___v7, IGrabber 
     {
         /// <summary>
         /// Every member is extern with InternalCall, so the body lives in the COM object. The

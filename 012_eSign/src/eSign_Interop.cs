@@ -342,6 +342,8 @@ namespace eSign
         [DispId(0x60020002)]
         public virtual extern void FeedGrabber([In, Out, MarshalAs(UnmanagedType.Interface)] ref IGrabber SignObj);
 
+        [DispId(0x60020003)]
+        public virtual extern byte Version { [MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
 
     [ComImport, ClassInterface(ClassInterfaceType.None),
@@ -365,6 +367,8 @@ namespace eSign
         [DispId(0x60020003)]
         public virtual extern void FinishGrab();
 
+        [DispId(0x60020004)]
+        public virtual extern string OrgDocName { [MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
 
     /// <summary>
@@ -387,6 +391,9 @@ namespace eSign
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(0x60020002)]
         void FeedGrabber([In, Out, MarshalAs(UnmanagedType.Interface)] ref IGrabber SignObj);
+        /// <summary>The version of the hashing the document's hasher does.</summary>
+        [DispId(0x60020003)]
+        byte Version { [MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
     [ComImport]
     [TypeLibType((short)0x10d0), Guid("F7F8162B-91D7-42E9-A7D0-290FC7EEA16C")]
@@ -402,6 +409,9 @@ namespace eSign
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(0x60020003)]
         void FinishGrab();
+        /// <summary>The name the signed part of the document goes by: the TagData the control was given.</summary>
+        [DispId(0x60020004)]
+        string OrgDocName { [MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
     public enum _HashType
     {
