@@ -133,7 +133,7 @@ l0:
 
     Private Sub Class_Initialize_Renamed()
         IsFirstHash = True
-        lngLangIndex = 100
+        lngLangIndex = 500
     End Sub
     Sub New()
         MyBase.New()

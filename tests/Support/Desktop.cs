@@ -17,7 +17,8 @@ namespace Support
 
         /// <summary>
         /// Runs action; message boxes it opens are recorded and closed with OK, any other modal
-        /// window is handed to answer (none: closed with Cancel). Returns the messages in order.
+        /// window is handed to answer (none: closed with Cancel), from the window's own message
+        /// loop, so that what answer opens is answered too. Returns the messages in order.
         /// </summary>
         public static List<string> Run(Action action, Action<Form> answer = null)
         {
@@ -37,7 +38,7 @@ namespace Support
                         form.DialogResult = DialogResult.OK;
                     }
                     else if (answer != null)
-                        answer(form);
+                        form.BeginInvoke(answer, form);
                     else
                         form.DialogResult = DialogResult.Cancel;
                 }

@@ -1,0 +1,120 @@
+// Stand-in for the eSign signature control (ProgIds eSign.eSignControl and eSign.eSignObj.1),
+// the control that 012_eSign declares and Office documents embed; no control or COM here. The
+// signer signs in the signing window (the mouse is the pen); the control then asks its document's
+// hasher (IDocInfo) for the document's hash and keeps it with the signature. AppID is kept as
+// given: the stand-in makes no licence decision of its own.
+using System;
+using System.Collections.Generic;
+using System.Drawing;
+using System.Linq;
+using System.Runtime.InteropServices;
+using System.Windows.Forms;
+using Devices;
+using eSign;
+using Microsoft.VisualBasic;
+
+namespace Office
+{
+    [ProgId("eSign.eSignControl")]
+    public class SignatureControl : IGrabber, IEmbedded
+    {
+        readonly List<byte> feed = new List<byte>();
+        bool finished;
+        byte[] hash;
+        List<List<Point>> ink;
+
+        /// <summary>The document the control sits in (a workbook, a Word document).</summary>
+        public object Container { get; set; }
+        public string AppID { get; set; }
+        public string TagData { get; set; }
+
+        public int IsSigned()
+        {
+            return ink != null ? 1 : 0;
+        }
+
+        /// <summary>
+        /// The signer signs; on OK the document's hash is taken, and the signature stands only
+        /// with it (a hasher that refuses leaves the control unsigned).
+        /// </summary>
+        public void StartSign()
+        {
+            using (var dialog = new SigningDialog("Signature", null, new Size(400, 200), null, Rectangle.Empty, "OK", "Clear", "Cancel"))
+            {
+                if (dialog.ShowDialog() != DialogResult.OK || dialog.Ink.Strokes.Count == 0)
+                    return;
+                byte[] taken = DocumentHash();
+                if (taken == null)
+                    return;
+                hash = taken;
+                ink = dialog.Ink.Strokes.ToList();
+            }
+        }
+
+        /// <summary>0 when the document is as it was signed, 1 when it changed, 2 when unsigned.</summary>
+        public int VerifyDocument()
+        {
+            if (ink == null)
+                return 2;
+            byte[] now = DocumentHash();
+            return now != null && now.SequenceEqual(hash) ? 0 : 1;
+        }
+
+        /// <summary>The hash the document's hasher feeds, or null when it feeds none.</summary>
+        byte[] DocumentHash()
+        {
+            var hasher = (IDocInfo)Interaction.CreateObject(HasherOf(Container));
+            IGrabber grabber = this;
+            feed.Clear();
+            finished = false;
+            hasher.DocID(ref grabber);
+            hasher.FeedGrabber(ref grabber);
+            return finished ? feed.ToArray() : null;
+        }
+
+        /// <summary>The ProgId of the hasher of a document of that kind.</summary>
+        protected virtual string HasherOf(object document)
+        {
+            return document is Microsoft.Office.Interop.Excel.Workbook ? "esExcel.eSignExcel" : "esWord.eSignWord";
+        }
+
+        public object GetParent()
+        {
+            return Container;
+        }
+
+        public void GrabBytes(ref Array NextFeed)
+        {
+            feed.AddRange(NextFeed.Cast<byte>());
+        }
+
+        public void FinishGrab()
+        {
+            finished = true;
+        }
+
+        /// <summary>What the signature covers, as the document's hasher reads it: the TagData.</summary>
+        public string OrgDocName
+        {
+            get { return TagData; }
+        }
+    }
+
+    /// <summary>The same control as Word embeds it.</summary>
+    [ProgId("eSign.eSignObj.1")]
+    public class SignatureObject : SignatureControl
+    {
+    }
+}
+
+namespace eSign
+{
+    /// <summary>Stand-in for the eSign manager that 004_esExcel's upgrade support declares; nothing uses it.</summary>
+    public interface eSMan
+    {
+    }
+
+    public class eSManClass : eSMan
+    {
+    }
+}
