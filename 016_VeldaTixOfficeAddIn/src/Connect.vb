@@ -99,6 +99,7 @@ Imports Microsoft.Office.Core
 						End If
 					End If
 				Next
+				Cancelled = True
 				frmSign = New frmSignatures
 				frmSign.ShowDialog()
 				' Cancelled and SignName are read after the dialog closes, and nothing is signed
@@ -366,7 +367,7 @@ Imports Microsoft.Office.Core
 	''' constructor means it is used only through its shared members.
 	''' </summary>
 	Friend Class PictureConverter
-		Inherits System.Windows.Forms.AxHost
+		Inherits ActiveXHost.AxHost
 
 		Private Sub New()
 			MyBase.New(String.Empty)

@@ -137,6 +137,27 @@ namespace ActiveXHost
             base.Dispose(disposing);
         }
 
+        /// <summary>The image as an OLE picture.</summary>
+        protected static object GetIPictureDispFromPicture(Image image)
+        {
+            return image == null ? null : new Picture(image);
+        }
+
+        protected static Image GetPictureFromIPicture(object picture)
+        {
+            return (picture as stdole.IPictureDisp)?.Image;
+        }
+
+        class Picture : stdole.IPictureDisp
+        {
+            public Picture(Image image)
+            {
+                Image = image;
+            }
+
+            public Image Image { get; }
+        }
+
         protected static Color GetColorFromOleColor(uint color)
         {
             return ColorTranslator.FromOle((int)color);
@@ -193,5 +214,14 @@ namespace ActiveXHost
 
             public string Value { get; }
         }
+    }
+}
+
+namespace stdole
+{
+    /// <summary>Stand-in for OLE's picture (stdole.IPictureDisp): here, the image itself.</summary>
+    public interface IPictureDisp
+    {
+        Image Image { get; }
     }
 }

@@ -1,5 +1,5 @@
 // Stand-ins for the Office type libraries that add-ins and hosts share (Office's core library,
-// the add-in extensibility interface, OLE's picture): only what the parts here use.
+// the add-in extensibility interface): only what the parts here use.
 using System;
 
 namespace Microsoft.Office.Core
@@ -59,15 +59,6 @@ namespace Extensibility
         void OnAddInsUpdate(ref Array custom);
         void OnStartupComplete(ref Array custom);
         void OnBeginShutdown(ref Array custom);
-    }
-}
-
-namespace stdole
-{
-    /// <summary>A picture as OLE hands it over: here, the image itself.</summary>
-    public interface IPictureDisp
-    {
-        System.Drawing.Image Image { get; }
     }
 }
 

@@ -39,7 +39,11 @@ namespace Office
         /// </summary>
         public void StartSign()
         {
-            using (var dialog = new SigningDialog("Signature", null, new Size(400, 200), null, Rectangle.Empty, "OK", "Clear", "Cancel"))
+            string signer;
+            using (var preferences = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(UserPreferences.Key))
+                signer = preferences?.GetValue("SignerName") as string;
+            string caption = string.IsNullOrEmpty(signer) ? "Signature" : "Signature: " + signer;
+            using (var dialog = new SigningDialog(caption, null, new Size(400, 200), null, Rectangle.Empty, "OK", "Clear", "Cancel"))
             {
                 if (dialog.ShowDialog() != DialogResult.OK || dialog.Ink.Strokes.Count == 0)
                     return;

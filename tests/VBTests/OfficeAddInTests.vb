@@ -1,0 +1,172 @@
+Imports Microsoft.Win32
+Imports VeldaTixOfficeAddIn
+Imports Word = Microsoft.Office.Interop.Word
+Imports Excel = Microsoft.Office.Interop.Excel
+
+Public Class OfficeAddInTests
+	Private Const Settings = "Software\VeldaTix\Desktop\8.0\Plug-in Settings\Word"
+	Private ReadOnly word As New Word.Application()
+	Private ReadOnly document As Word.Document
+	Private ReadOnly addIn As New Connect()
+
+	Public Sub New()
+		document = word.Documents.Add()
+		document.Text = "I agree to pay 100."
+		addIn.OnConnection(word, Extensibility.ext_ConnectMode.ext_cm_Startup, Nothing, Nothing)
+		Using key = Registry.CurrentUser.CreateSubKey(Settings)
+			key.SetValue("ValidateOnPrint", "False")
+			key.SetValue("ValidateOnSave", "False")
+		End Using
+	End Sub
+
+	Private Function Field(n As Integer) As Object
+		Return document.InlineShapes.Cast(Of Word.InlineShape)().ElementAt(n).OLEFormat.Object
+	End Function
+
+	''' <summary>Sign Signature Field; the field list is answered by choose, the signing window by sign.</summary>
+	Private Function SignField(choose As Action(Of Form), Optional sign As String = "OK") As List(Of String)
+		Return Desktop.Run(Sub() addIn.MSWordSignSignatureField(Nothing),
+			Sub(window)
+				If TypeOf window Is frmSignatures Then choose(window) Else Stylus.Sign(window, sign)
+			End Sub)
+	End Function
+
+	Private Shared Sub ChooseFirst(list As Form)
+		Desktop.Press(list, "Sign")
+	End Sub
+
+	Private Function InsertAndSign() As Object
+		addIn.MSWordInsertSignatureField(Nothing)
+		SignField(AddressOf ChooseFirst)
+		Return Field(0)
+	End Function
+
+	<Fact>
+	Public Sub TheRibbonIsTheHostsOwn()
+		Assert.Contains("onAction=""MSWordSignSignatureField""", addIn.GetCustomUI("x"))
+		Dim excelAddIn As New Connect()
+		excelAddIn.OnConnection(New Excel.Application(), Extensibility.ext_ConnectMode.ext_cm_Startup, Nothing, Nothing)
+		Dim ribbon = excelAddIn.GetCustomUI("x")
+		Assert.Contains("onAction=""MSExcelInsertSignatureField""", ribbon)
+		Assert.DoesNotContain("MSWord", ribbon)
+	End Sub
+
+	<Fact>
+	Public Sub EveryRibbonImageIsGiven()
+		For Each name In {"Insert.ico", "Preferences.ico", "Sign.ico", "Configuration2.ico", "ProtectDocument.ico", "VerifyAllSignatures2.ico", "Unknown.ico"}
+			Assert.Equal(New Drawing.Size(16, 16), addIn.GetImage(name).Image.Size)
+		Next
+	End Sub
+
+	<Fact>
+	Public Sub AFieldIsInsertedThenSigned()
+		addIn.MSWordInsertSignatureField(Nothing)
+		Assert.Equal("eSign.eSignObj.1", document.InlineShapes.Cast(Of Word.InlineShape)().Single().OLEFormat.ProgID)
+		Dim listed As New List(Of String)
+		SignField(Sub(list)
+					  listed.AddRange(DirectCast(Stylus.Find(list, "lstSignatures"), ListBox).Items.Cast(Of String)())
+					  Desktop.Press(list, "Sign")
+				  End Sub)
+		Assert.Equal({"Signature1"}, listed)
+		Assert.Equal(1, Field(0).IsSigned())
+	End Sub
+
+	<Fact>
+	Public Sub WithNoUnsignedFieldSigningSaysSo()
+		InsertAndSign()
+		Assert.Equal({"There are no unsigned Signature Fields to Sign."}, SignField(AddressOf ChooseFirst))
+	End Sub
+
+	<Fact>
+	Public Sub WithNoDocumentSigningDoesNothing()
+		Dim empty As New Word.Application()
+		Dim other As New Connect()
+		other.OnConnection(empty, Extensibility.ext_ConnectMode.ext_cm_Startup, Nothing, Nothing)
+		Assert.Empty(Desktop.Run(Sub() other.MSWordSignSignatureField(Nothing)))
+	End Sub
+
+	<Fact>
+	Public Sub CancelOrClosingTheListSignsNothing()
+		addIn.MSWordInsertSignatureField(Nothing)
+		SignField(AddressOf ChooseFirst, "Cancel")
+		Dim windows = 0
+		Desktop.Run(Sub() addIn.MSWordSignSignatureField(Nothing),
+			Sub(window)
+				windows += 1
+				If TypeOf window Is frmSignatures Then window.Close() Else Stylus.Sign(window)
+			End Sub)
+		Assert.Equal(1, windows)
+		SignField(Sub(list) Desktop.Press(list, "Cancel"))
+		Assert.Equal(0, Field(0).IsSigned())
+	End Sub
+
+	<Fact>
+	Public Sub VerifyAllSaysSoOnlyWhileTheDocumentIsUnchanged()
+		InsertAndSign()
+		Assert.Equal({"Signature(s) verified successfully."}, Desktop.Run(Sub() addIn.MSWordVerifyAllSignatures(Nothing)))
+		document.Text &= " Or 900."
+		Assert.Equal({"1 signature(s) do not match the document: it changed after signing."}, Desktop.Run(Sub() addIn.MSWordVerifyAllSignatures(Nothing)))
+	End Sub
+
+	<Fact>
+	Public Sub AProtectedDocumentTakesNoEdits()
+		addIn.MSWordProtectDocument(Nothing)
+		Assert.Throws(Of InvalidOperationException)(Sub() document.Text = "changed")
+	End Sub
+
+	<Fact>
+	Public Sub PreferencesNameTheSigner()
+		Desktop.Run(Sub() addIn.MSWordPreferences(Nothing),
+			Sub(dialog)
+				Stylus.Find(dialog, "SignerName").Text = "Ann Lee"
+				Desktop.Press(dialog, "OK")
+			End Sub)
+		addIn.MSWordInsertSignatureField(Nothing)
+		Dim caption = ""
+		Desktop.Run(Sub() Field(0).StartSign(), Sub(window)
+													caption = window.Text
+													Stylus.Sign(window)
+												End Sub)
+		Assert.Equal("Signature: Ann Lee", caption)
+	End Sub
+
+	''' <summary>Prints and saves a signed document after changing it; what verification says.</summary>
+	Private Function PrintAndSaveAfterAChange() As List(Of String)
+		InsertAndSign()
+		document.Text &= " Or 900."
+		Return Desktop.Run(Sub()
+							   document.PrintOut()
+							   document.Save()
+						   End Sub)
+	End Function
+
+	<Fact>
+	Public Sub ConfigurationTurnsVerifyingOnPrintAndSaveOn()
+		Desktop.Run(Sub() addIn.MSWordConfiguration(Nothing),
+			Sub(dialog)
+				DirectCast(Stylus.Find(dialog, "ValidateOnPrint"), CheckBox).Checked = True
+				DirectCast(Stylus.Find(dialog, "ValidateOnSave"), CheckBox).Checked = True
+				Desktop.Press(dialog, "OK")
+			End Sub)
+		Assert.Equal(2, PrintAndSaveAfterAChange().Count)
+	End Sub
+
+	<Fact>
+	Public Sub PrintingAndSavingDoNotVerifyUnlessTheRegistrySays()
+		Assert.Empty(PrintAndSaveAfterAChange())
+	End Sub
+
+	<Fact>
+	Public Sub ExcelsInsertSignatureHandsOverToTheExcelSigner()
+		Dim excelApp As New Excel.Application()
+		excelApp.Workbooks.Add()
+		Dim excelAddIn As New Connect()
+		excelAddIn.OnConnection(excelApp, Extensibility.ext_ConnectMode.ext_cm_Startup, Nothing, Nothing)
+		Dim asked = ""
+		Desktop.Run(Sub() excelAddIn.MSExcelInsertSignatureField(Nothing), Sub(dialog)
+																			   asked = dialog.Text
+																			   Desktop.Press(dialog, "&Cancel")
+																		   End Sub)
+		Assert.Equal("Authenticate", asked)
+	End Sub
+End Class
