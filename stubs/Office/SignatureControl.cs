@@ -1,5 +1,6 @@
-// Stand-in for the eSign signature control (ProgIds eSign.eSignControl and eSign.eSignObj.1),
-// the control that 012_eSign declares and Office documents embed; no control or COM here. The
+// Stand-ins for the eSign signature control (ProgIds eSign.eSignControl and eSign.eSignObj.1),
+// the control that 012_eSign declares and Office documents embed, and for its InfoPath sibling
+// (ESIGNLib); no control or COM here. The
 // signer signs in the signing window (the mouse is the pen); the control then asks its document's
 // hasher (IDocInfo) for the document's hash and keeps it with the signature. AppID is kept as
 // given: the stand-in makes no licence decision of its own.
@@ -15,18 +16,16 @@ using Microsoft.VisualBasic;
 
 namespace Office
 {
-    [ProgId("eSign.eSignControl")]
-    public class SignatureControl : IGrabber, IEmbedded
+    /// <summary>
+    /// What the signature controls share: the signer signs, the document's hash is taken through
+    /// the control's grabber, and the signature stands only with it; verifying hashes again.
+    /// </summary>
+    public abstract class SigningControl
     {
-        readonly List<byte> feed = new List<byte>();
-        bool finished;
+        protected readonly List<byte> feed = new List<byte>();
+        protected bool finished;
         byte[] hash;
         List<List<Point>> ink;
-
-        /// <summary>The document the control sits in (a workbook, a Word document).</summary>
-        public object Container { get; set; }
-        public string AppID { get; set; }
-        public string TagData { get; set; }
 
         public int IsSigned()
         {
@@ -47,7 +46,7 @@ namespace Office
             {
                 if (dialog.ShowDialog() != DialogResult.OK || dialog.Ink.Strokes.Count == 0)
                     return;
-                byte[] taken = DocumentHash();
+                byte[] taken = DocumentHash(true);
                 if (taken == null)
                     return;
                 hash = taken;
@@ -60,12 +59,33 @@ namespace Office
         {
             if (ink == null)
                 return 2;
-            byte[] now = DocumentHash();
+            byte[] now = DocumentHash(false);
             return now != null && now.SequenceEqual(hash) ? 0 : 1;
         }
 
-        /// <summary>The hash the document's hasher feeds, or null when it feeds none.</summary>
-        byte[] DocumentHash()
+        /// <summary>The hash the document's hasher feeds (at signing, after it names the document), or null.</summary>
+        protected abstract byte[] DocumentHash(bool signing);
+
+        public void GrabBytes(ref Array NextFeed)
+        {
+            feed.AddRange(NextFeed.Cast<byte>());
+        }
+
+        public void FinishGrab()
+        {
+            finished = true;
+        }
+    }
+
+    [ProgId("eSign.eSignControl")]
+    public class SignatureControl : SigningControl, IGrabber, IEmbedded
+    {
+        /// <summary>The document the control sits in (a workbook, a Word document).</summary>
+        public object Container { get; set; }
+        public string AppID { get; set; }
+        public string TagData { get; set; }
+
+        protected override byte[] DocumentHash(bool signing)
         {
             var hasher = (IDocInfo)Interaction.CreateObject(HasherOf(Container));
             IGrabber grabber = this;
@@ -77,7 +97,7 @@ namespace Office
         }
 
         /// <summary>The ProgId of the hasher of a document of that kind.</summary>
-        protected virtual string HasherOf(object document)
+        static string HasherOf(object document)
         {
             return document is Microsoft.Office.Interop.Excel.Workbook ? "esExcel.eSignExcel" : "esWord.eSignWord";
         }
@@ -85,16 +105,6 @@ namespace Office
         public object GetParent()
         {
             return Container;
-        }
-
-        public void GrabBytes(ref Array NextFeed)
-        {
-            feed.AddRange(NextFeed.Cast<byte>());
-        }
-
-        public void FinishGrab()
-        {
-            finished = true;
         }
 
         /// <summary>What the signature covers, as the document's hasher reads it: the TagData.</summary>
@@ -108,6 +118,29 @@ namespace Office
     [ProgId("eSign.eSignObj.1")]
     public class SignatureObject : SignatureControl
     {
+    }
+
+    /// <summary>
+    /// The signature control of InfoPath forms (ESIGNLib): its hasher is esInfoPath.InfoPathSign,
+    /// which may cancel the signing.
+    /// </summary>
+    public class InfoPathSignatureControl : SigningControl, ESIGNLib.IIPGrabber
+    {
+        public bool Cancelled { get; set; }
+
+        protected override byte[] DocumentHash(bool signing)
+        {
+            var hasher = (ESIGNLib.IIPDocInfo)Interaction.CreateObject("esInfoPath.InfoPathSign");
+            ESIGNLib.IIPGrabber grabber = this;
+            feed.Clear();
+            finished = Cancelled = false;
+            if (signing)
+                hasher.DocID(ref grabber);
+            if (Cancelled)
+                return null;
+            hasher.FeedGrabber(ref grabber);
+            return finished ? feed.ToArray() : null;
+        }
     }
 }
 
