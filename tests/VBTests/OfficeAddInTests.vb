@@ -59,16 +59,23 @@ Public Class OfficeAddInTests
 	End Sub
 
 	<Fact>
-	Public Sub AFieldIsInsertedThenSigned()
+	Public Sub FieldsAreInsertedThenTheChosenOneIsSigned()
 		addIn.MSWordInsertSignatureField(Nothing)
-		Assert.Equal("eSign.eSignObj.1", document.InlineShapes.Cast(Of Word.InlineShape)().Single().OLEFormat.ProgID)
+		addIn.MSWordInsertSignatureField(Nothing)
+		Dim shapes = document.InlineShapes.Cast(Of Word.InlineShape)().ToList()
+		Assert.Equal({"eSign.eSignObj.1", "eSign.eSignObj.1"}, shapes.Select(Function(s) s.OLEFormat.ProgID))
 		Dim listed As New List(Of String)
+		Dim selected As Boolean
 		SignField(Sub(list)
-					  listed.AddRange(DirectCast(Stylus.Find(list, "lstSignatures"), ListBox).Items.Cast(Of String)())
+					  Dim fields = DirectCast(Stylus.Find(list, "lstSignatures"), ListBox)
+					  listed.AddRange(fields.Items.Cast(Of String)())
+					  fields.SelectedIndex = 1
+					  selected = shapes(1).Selected AndAlso Not shapes(0).Selected
 					  Desktop.Press(list, "Sign")
 				  End Sub)
-		Assert.Equal({"Signature1"}, listed)
-		Assert.Equal(1, Field(0).IsSigned())
+		Assert.Equal({"Signature1", "Signature2"}, listed)
+		Assert.True(selected)
+		Assert.Equal({0, 1}, shapes.Select(Function(s) CInt(s.OLEFormat.Object.IsSigned())))
 	End Sub
 
 	<Fact>

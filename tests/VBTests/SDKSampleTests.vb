@@ -125,6 +125,8 @@ Public Class SDKSampleTests
 	Public Sub OpenSignWithoutSignDataOpensNothing()
 		form.cmdOpenSign.PerformClick()
 		Assert.Equal(0, form.VeldaTix1.IsSigned)
+		Assert.Equal(eSign3.ERROR_TYPE.eSign_INVALID_SIGNATURE_DATA, form.VeldaTix1.OpenSign("bm90IHNpZ24gZGF0YQ=="))
+		Assert.Equal(0, form.VeldaTix1.IsSigned)
 	End Sub
 
 	<Fact>
