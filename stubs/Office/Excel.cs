@@ -247,12 +247,6 @@ namespace Microsoft.Office.Interop.Excel
             set { First.Formula = value ?? ""; }
         }
 
-        public object Value
-        {
-            get { return First.Formula; }
-            set { First.Formula = Convert.ToString(value); }
-        }
-
         /// <summary>What the first cell shows (no formulas are worked out here).</summary>
         public string Text { get { return First.Formula; } }
 
@@ -360,27 +354,9 @@ namespace Microsoft.Office.Interop.Excel
         public ColorFormat BackColor { get; } = new ColorFormat();
     }
 
-    public class ColorFormat : IConvertible
+    public class ColorFormat
     {
         public int RGB { get; set; }
-
-        TypeCode IConvertible.GetTypeCode() { return TypeCode.Object; }
-        string IConvertible.ToString(IFormatProvider provider) { return RGB.ToString(provider); }
-        bool IConvertible.ToBoolean(IFormatProvider provider) { return RGB != 0; }
-        byte IConvertible.ToByte(IFormatProvider provider) { return Convert.ToByte(RGB); }
-        char IConvertible.ToChar(IFormatProvider provider) { return Convert.ToChar(RGB); }
-        DateTime IConvertible.ToDateTime(IFormatProvider provider) { throw new InvalidCastException(); }
-        decimal IConvertible.ToDecimal(IFormatProvider provider) { return RGB; }
-        double IConvertible.ToDouble(IFormatProvider provider) { return RGB; }
-        short IConvertible.ToInt16(IFormatProvider provider) { return Convert.ToInt16(RGB); }
-        int IConvertible.ToInt32(IFormatProvider provider) { return RGB; }
-        long IConvertible.ToInt64(IFormatProvider provider) { return RGB; }
-        sbyte IConvertible.ToSByte(IFormatProvider provider) { return Convert.ToSByte(RGB); }
-        float IConvertible.ToSingle(IFormatProvider provider) { return RGB; }
-        object IConvertible.ToType(Type conversionType, IFormatProvider provider) { return Convert.ChangeType(RGB, conversionType, provider); }
-        ushort IConvertible.ToUInt16(IFormatProvider provider) { return Convert.ToUInt16(RGB); }
-        uint IConvertible.ToUInt32(IFormatProvider provider) { return Convert.ToUInt32(RGB); }
-        ulong IConvertible.ToUInt64(IFormatProvider provider) { return Convert.ToUInt64(RGB); }
     }
 
     public class TextEffectFormat

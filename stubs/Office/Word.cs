@@ -21,14 +21,13 @@ namespace Microsoft.Office.Interop.Word
 
         public Documents Documents { get; }
         public Document ActiveDocument { get; internal set; }
-        public int ScreenRefreshes { get; private set; }
 
         public event ApplicationEvents4_DocumentBeforePrintEventHandler DocumentBeforePrint;
         public event ApplicationEvents4_DocumentBeforeSaveEventHandler DocumentBeforeSave;
 
+        /// <summary>Nothing to repaint: this Word has no window.</summary>
         public void ScreenRefresh()
         {
-            ScreenRefreshes++;
         }
 
         /// <summary>Raised as Word does before it prints the document; true when it may go ahead.</summary>
@@ -199,11 +198,9 @@ namespace Microsoft.Office.Interop.Word
         public string ProgID { get; }
         public string ClassType { get; }
         public object Object { get; }
-        public WdOLEVerb LastVerb { get; private set; }
-
+        /// <summary>The embedded objects here have no window of their own to open or activate.</summary>
         public void DoVerb(object VerbIndex = null)
         {
-            LastVerb = VerbIndex == null ? WdOLEVerb.wdOLEVerbPrimary : (WdOLEVerb)Convert.ToInt32(VerbIndex);
         }
     }
 }
