@@ -8,14 +8,13 @@ using System.Drawing.Imaging;
 using System.IO;
 using System.Linq;
 using System.Runtime.InteropServices;
-using System.Runtime.InteropServices.ComTypes;
 using System.Windows.Forms;
 using EPADINKCTRLLib;
 
 namespace Devices
 {
     [Guid("153F3497-03A4-4DAB-B2BB-FAB40DB66FFC")]
-    public class ePadInk : IPad, IConnectionPointContainer
+    public class ePadInk : ConnectionPoints, IPad
     {
         static readonly Size ScreenSize = new Size(320, 240);
         static readonly string[] FontNames = { "Arial", "Courier New", "Microsoft Sans Serif", "Tahoma", "Times New Roman", "Verdana" };
@@ -30,7 +29,6 @@ namespace Devices
         };
         static readonly string[] EventIds = { "", "OK", "Cancel", "Clear", "Yes", "No", "Next", "Prev", "Accept", "Decline", "Done" };
 
-        readonly ConnectionPoints events = new ConnectionPoints(typeof(_IPadEvents));
         readonly List<KeyValuePair<Rectangle, int>> hotSpots = new List<KeyValuePair<Rectangle, int>>();
         PadWindow pad;
         int screenId;
@@ -39,6 +37,10 @@ namespace Devices
         _TextAlignment alignment;
         FontNameS fontName;
         bool closeButton;
+
+        public ePadInk() : base(typeof(_IPadEvents))
+        {
+        }
 
         public int OpenConnection()
         {
@@ -83,7 +85,7 @@ namespace Devices
 
         void PenMoved(object sender, MouseEventArgs e)
         {
-            events.Raise<_IPadEvents>(sink => sink.OnPenMove(e.X, e.Y, 512, 1, 0, 0, Environment.TickCount));
+            Raise<_IPadEvents>(sink => sink.OnPenMove(e.X, e.Y, 512, 1, 0, 0, Environment.TickCount));
         }
 
         /// <summary>The program's bitmaps would show where to tap: the hot spots are outlined.</summary>
@@ -106,7 +108,7 @@ namespace Devices
                     }
                     if (pad.Buttons.ContainsKey("Clear") && spot.Key == pad.Buttons["Clear"])
                         pad.Screen.ClearInk();
-                    events.Raise<_IPadEvents>(sink => sink.OnHandleData(up.X, up.Y, screenId, spot.Value));
+                    Raise<_IPadEvents>(sink => sink.OnHandleData(up.X, up.Y, screenId, spot.Value));
                     return;
                 }
         }
@@ -232,16 +234,6 @@ namespace Devices
                     }
                 });
             return 1;
-        }
-
-        void IConnectionPointContainer.EnumConnectionPoints(out IEnumConnectionPoints ppEnum)
-        {
-            events.EnumConnectionPoints(out ppEnum);
-        }
-
-        void IConnectionPointContainer.FindConnectionPoint(ref Guid riid, out IConnectionPoint ppCP)
-        {
-            events.FindConnectionPoint(ref riid, out ppCP);
         }
     }
 }

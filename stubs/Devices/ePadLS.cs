@@ -8,7 +8,6 @@ using System.Drawing;
 using System.Linq;
 using System.Net;
 using System.Runtime.InteropServices;
-using System.Runtime.InteropServices.ComTypes;
 using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using ePadLSActiveXLib;
@@ -16,10 +15,9 @@ using ePadLSActiveXLib;
 namespace Devices
 {
     [Guid("10CDAC68-97C4-4DDD-9140-E1FAB97B31FA")]
-    public class ePadLS : _DePadLSActiveX, IConnectionPointContainer
+    public class ePadLS : ConnectionPoints, _DePadLSActiveX
     {
         static readonly Size ScreenSize = new Size(320, 234);
-        readonly ConnectionPoints events = new ConnectionPoints(typeof(_DePadLSActiveXEvents));
         readonly BitmapCollection bitmaps;
         readonly WidgetSet widgets;
         readonly InkRegionSettings ink = new InkRegionSettings();
@@ -29,7 +27,7 @@ namespace Devices
         Entry entry;
         int sequence;
 
-        public ePadLS()
+        public ePadLS() : base(typeof(_DePadLSActiveXEvents))
         {
             bitmaps = new BitmapCollection(this);
             widgets = new WidgetSet(this);
@@ -215,7 +213,7 @@ namespace Devices
         void PenMoved(object sender, MouseEventArgs e)
         {
             if (e.Button == MouseButtons.Left && ink.Enabled && ink.Region.Contains(e.Location))
-                events.Raise<_DePadLSActiveXEvents>(sink => sink.FirePadData(e.X, e.Y, 512, 1, Environment.TickCount, ++sequence));
+                Raise<_DePadLSActiveXEvents>(sink => sink.FirePadData(e.X, e.Y, 512, 1, Environment.TickCount, ++sequence));
         }
 
         /// <summary>A tap: a key of the keyboard or number pad, or else the widget under the pen.</summary>
@@ -233,32 +231,22 @@ namespace Devices
                     continue;
                 short id = w.Key;
                 if (widget.Type == lsWidgetType.lswidgButton)
-                    events.Raise<_DePadLSActiveXEvents>(sink => sink.WidgetPress(id));
+                    Raise<_DePadLSActiveXEvents>(sink => sink.WidgetPress(id));
                 else if (widget.Type == lsWidgetType.lswidgRadioButton)
                 {
                     foreach (lsWidget other in widgets.All.Select(o => o.Value).Where(o => o.Type == lsWidgetType.lswidgRadioButton))
                         other.Checked = other == widget;
                     Redraw();
-                    events.Raise<_DePadLSActiveXEvents>(sink => sink.WidgetCheck(id, true));
+                    Raise<_DePadLSActiveXEvents>(sink => sink.WidgetCheck(id, true));
                 }
                 else if (widget.Type == lsWidgetType.lswidgCheckBox)
                 {
                     widget.Checked = !widget.Checked;
                     Redraw();
-                    events.Raise<_DePadLSActiveXEvents>(sink => sink.WidgetCheck(id, widget.Checked));
+                    Raise<_DePadLSActiveXEvents>(sink => sink.WidgetCheck(id, widget.Checked));
                 }
                 return;
             }
-        }
-
-        void IConnectionPointContainer.EnumConnectionPoints(out IEnumConnectionPoints ppEnum)
-        {
-            events.EnumConnectionPoints(out ppEnum);
-        }
-
-        void IConnectionPointContainer.FindConnectionPoint(ref Guid riid, out IConnectionPoint ppCP)
-        {
-            events.FindConnectionPoint(ref riid, out ppCP);
         }
 
         /// <summary>The pad's bitmaps, at positions from 1: each Add takes the lowest free one.</summary>
@@ -433,9 +421,9 @@ namespace Devices
                     string output = typed;
                     bool accepted = key != "Cancel";
                     if (numbers)
-                        owner.events.Raise<_DePadLSActiveXEvents>(sink => sink.PinpadOutput(output, accepted));
+                        owner.Raise<_DePadLSActiveXEvents>(sink => sink.PinpadOutput(output, accepted));
                     else
-                        owner.events.Raise<_DePadLSActiveXEvents>(sink => sink.KeyboardOutput(output, accepted));
+                        owner.Raise<_DePadLSActiveXEvents>(sink => sink.KeyboardOutput(output, accepted));
                     return;
                 }
                 if (key == Back)
