@@ -107,13 +107,13 @@ ErrHandler:
         Dim intPos As Integer
         Dim intPosL As Integer
         Dim strTemp As String
-        If InStr(1, strHash, "<Signature", CompareMethod.Binary) = 0 Then
+        If InStr(1, strHash, "<Signature ", CompareMethod.Binary) = 0 Then
             ProcessDigitalSigns = strHash
             Exit Function
         End If
         strTemp = strHash
         While InStr(1, strTemp, "<Signature ", CompareMethod.Binary) > 0
-            intPos = InStr(1, strTemp, "<Signature", CompareMethod.Binary)
+            intPos = InStr(1, strTemp, "<Signature ", CompareMethod.Binary)
             If intPos > 0 Then
                 intPosL = InStr(intPos, strTemp, "</Signature>", CompareMethod.Binary)
                 ' Adding 12 skips the length of "</Signature>", so the whole element from

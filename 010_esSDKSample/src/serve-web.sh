@@ -18,6 +18,7 @@ http {
   server {
     listen 127.0.0.1:$port;
     root $site;
+    location ~ ^/(bin|obj)/|\.sh\$ { deny all; }
     location / {
       include /etc/nginx/fastcgi_params;
       fastcgi_param PATH_INFO "";
@@ -31,5 +32,6 @@ fastcgi-mono-server4 /applications=/:"$site" /socket=tcp:127.0.0.1:$((port + 1))
 servers=$!
 nginx -c "$run/nginx.conf" &
 servers="$servers $!"
-trap 'kill $servers 2>/dev/null; exit' INT TERM
+trap 'kill $servers 2>/dev/null; rm -rf "$run"' EXIT
+trap 'exit' INT TERM
 wait

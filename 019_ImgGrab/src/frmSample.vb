@@ -113,11 +113,10 @@ Friend Class frmSample
         ' Load sets -1, and only First sets a real index. Last and Next do nothing until First has
         ' been pressed once, and Previous needs an index above 0.
         If Not intCurRecord = -1 Then
-            ' The new index comes from the row count of the previous fill, read before Clear
-            ' empties the table. With 5 rows it becomes 4.
-            intCurRecord = myAccDataSet.Tables(0).Rows.Count - 1
             myAccDataSet.Clear()
             myAccAdapter.Fill(myAccDataSet)
+            ' The new index comes from the row count of this fill. With 5 rows it becomes 4.
+            intCurRecord = myAccDataSet.Tables(0).Rows.Count - 1
             'If current record count is grtr then 0
             If myAccDataSet.Tables(0).Rows.Count > 0 Then
                 Clear_ALL()

@@ -14,8 +14,9 @@ typedef struct {
     unsigned char block[64];
 } md5_context;
 
-#define MAX_CONTEXTS 256
-static md5_context *contexts[MAX_CONTEXTS];
+/* Contexts are not capped: the table grows as handles are asked for. */
+static md5_context **contexts;
+static int capacity;
 
 static const uint32_t sines[64] = {
     0xd76aa478, 0xe8c7b756, 0x242070db, 0xc1bdceee, 0xf57c0faf, 0x4787c62a, 0xa8304613, 0xfd469501,
@@ -56,7 +57,7 @@ static void md5_block(md5_context *c, const unsigned char *block) {
 }
 
 static md5_context *context(int handle) {
-    return handle >= 1 && handle <= MAX_CONTEXTS ? contexts[handle - 1] : NULL;
+    return handle >= 1 && handle <= capacity ? contexts[handle - 1] : NULL;
 }
 
 void MD5_Reset(int handle) {
@@ -66,16 +67,22 @@ void MD5_Reset(int handle) {
     c->length = 0;
 }
 
-/* Returns a handle from 1 up, or 0 when none is free. */
+/* Returns a handle from 1 up, or 0 when out of memory. */
 int MD5_Create(void) {
-    for (int i = 0; i < MAX_CONTEXTS; i++)
-        if (!contexts[i]) {
-            contexts[i] = malloc(sizeof(md5_context));
-            if (!contexts[i]) return 0;
-            MD5_Reset(i + 1);
-            return i + 1;
-        }
-    return 0;
+    int i = 0;
+    while (i < capacity && contexts[i]) i++;
+    if (i == capacity) {
+        int grown = capacity ? 2 * capacity : 256;
+        md5_context **table = realloc(contexts, grown * sizeof *table);
+        if (!table) return 0;
+        memset(table + capacity, 0, (grown - capacity) * sizeof *table);
+        contexts = table;
+        capacity = grown;
+    }
+    contexts[i] = malloc(sizeof(md5_context));
+    if (!contexts[i]) return 0;
+    MD5_Reset(i + 1);
+    return i + 1;
 }
 
 void MD5_Update(int handle, const unsigned char *data, int length) {

@@ -35,6 +35,16 @@ Public Class InfoPathTests
 	End Sub
 
 	<Fact>
+	Public Sub AFormWithASignatureDateFieldSignsAndVerifies()
+		Dim dated = "<Permit><SignatureDate>2024-06-02</SignatureDate><Amount>100</Amount></Permit>"
+		document.View.Edited = dated
+		Assert.Empty(Sign())
+		Assert.Equal(1, control.IsSigned())
+		Assert.Equal(0, control.VerifyDocument())
+		Assert.Equal(1, VerifyAfter(dated.Replace(">100<", ">900<")))
+	End Sub
+
+	<Fact>
 	Public Sub WithTwoFormsOpenSigningIsRefused()
 		app.XDocuments.Open(Form)
 		Assert.Equal({"Document hash cannot be computed when multiple documents are open.  Hence Act-Of-Signing cannot be continued."}, Sign())

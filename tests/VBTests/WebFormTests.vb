@@ -27,6 +27,7 @@ Public Class WebFormTests
 			Next
 			Assert.Contains("<form method=""post"" action=""WebForm1.aspx"" id=""frmVeldaTix"">", page)
 			Assert.Contains("<span id=""Label1""></span>", page)
+			Assert.Throws(Of WebException)(Function() New WebClient().DownloadData("http://127.0.0.1:" & Port & "/bin/esSDKSampleWeb.dll"))
 		Finally
 			Process.Start("kill", server.Id.ToString()).WaitForExit()
 		End Try
