@@ -77,6 +77,7 @@ namespace CSharpTests
             Assert.True(Get<RadioButton>("rdoQues2Yes").Checked);
             foreach (string box in new[] { "pbPaper", "pbNationality", "pbCarReg" })
                 Assert.NotNull(Get<PictureBox>(box).Image);
+            Assert.True(Pixels.Count((Bitmap)Get<PictureBox>("pbPaper").Image) > 20, "no ink in the picture");
             Assert.True(File.Exists(Output("paper.bmp")));
             Assert.False(Pad.Visible);
             Assert.Equal(1, Get<AxesCapture>("esCapture1").IsSigned);
@@ -104,18 +105,6 @@ namespace CSharpTests
             Tap(Continental);
             Assert.True(Get<RadioButton>("rdoQues1Cont").Checked);
             Assert.False(Get<RadioButton>("rdoQues1Trad").Checked);
-        }
-
-        [Fact]
-        public void TheWrittenAnswerShowsInItsPicture()
-        {
-            Tap(Yes);
-            Tap(Traditional);
-            Tap(Yes);
-            WriteAndNext();
-            var picture = (Bitmap)Get<PictureBox>("pbPaper").Image;
-            Assert.Equal(Get<PictureBox>("pbPaper").Size, picture.Size);
-            Assert.True(Pixels.Count(picture) > 20, "no ink in the picture");
         }
 
         int InkOfSignature()

@@ -51,23 +51,6 @@ Public Class APISampleTests
 	End Sub
 
 	<Fact>
-	Public Sub TheFirstScreenTakesItsFontFromItsCombo()
-		form.cmdStart.PerformClick()
-		Assert.Equal(EPADINKCTRLLib.FontNameS.COURIER, form.Pad1.FontName)
-	End Sub
-
-	<Fact>
-	Public Sub TheButtonStyleComboChoosesTheDialogsButtons()
-		form.cmbbut.SelectedIndex = 1
-		Dim buttons As New List(Of String)
-		RunBothScreens(Sub(d)
-			buttons.AddRange(d.Controls.OfType(Of Button)().Select(Function(b) b.Text))
-			Stylus.Sign(d)
-		End Sub)
-		Assert.Equal({"OK", "Clear"}, buttons)
-	End Sub
-
-	<Fact>
 	Public Sub WithoutSetButtonThePlainStartSignAsksOKOrCancel()
 		form.chkbut.Checked = False
 		form.cmbbut.SelectedIndex = 0

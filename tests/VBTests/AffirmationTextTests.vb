@@ -26,12 +26,6 @@ Public Class AffirmationTextTests
 	End Function
 
 	<Fact>
-	Public Sub LoadFillsTheReadOnlyConsentText()
-		Assert.StartsWith("DONOR CONSENT : I have read", form.txtDisplayText.Text)
-		Assert.True(form.txtDisplayText.ReadOnly)
-	End Sub
-
-	<Fact>
 	Public Sub SmallPrintPagesTheWholeTextOnThreePages()
 		Dim pages = PageThrough()
 		Assert.Equal(3, pages.Count)

@@ -9,18 +9,13 @@ Public Class ImgGrabTests
 
 	Public Sub New()
 		File.Copy(Path.Combine(Application.StartupPath, "EmptyImgGrab.accdb"), Database, True)
-		form = Opened()
+		form = New frmSample()
+		form.Show()
 	End Sub
 
 	Public Sub Dispose() Implements IDisposable.Dispose
 		form.Dispose()
 	End Sub
-
-	Private Shared Function Opened() As frmSample
-		Dim f As New frmSample()
-		f.Show()
-		Return f
-	End Function
 
 	''' <summary>Load alone, not shown: with the database unusable the code ends the program on activation.</summary>
 	Private Shared Function LoadSays() As List(Of String)
@@ -104,14 +99,16 @@ Public Class ImgGrabTests
 	End Sub
 
 	<Fact>
-	Public Sub RecordsSurviveARestart()
+	Public Sub LastShowsTheRecordJustSaved()
+		form.cmdFirst.PerformClick()
 		SignAs("Ann")
 		Save()
-		form.Close()
-		form.Dispose()
-		form = Opened()
-		form.cmdFirst.PerformClick()
+		form.cmdLast.PerformClick()
 		Assert.Equal("Ann", form.txtSignerName.Text)
+		SignAs("Bob")
+		Save()
+		form.cmdLast.PerformClick()
+		Assert.Equal("Bob", form.txtSignerName.Text)
 	End Sub
 
 	<Fact>

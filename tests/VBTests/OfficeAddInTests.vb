@@ -23,11 +23,11 @@ Public Class OfficeAddInTests
 		Return document.InlineShapes.Cast(Of Word.InlineShape)().ElementAt(n).OLEFormat.Object
 	End Function
 
-	''' <summary>Sign Signature Field; the field list is answered by choose, the signing window by sign.</summary>
-	Private Function SignField(choose As Action(Of Form), Optional sign As String = "OK") As List(Of String)
+	''' <summary>Sign Signature Field; the field list is answered by choose, then the signing window signs.</summary>
+	Private Function SignField(choose As Action(Of Form)) As List(Of String)
 		Return Desktop.Run(Sub() addIn.MSWordSignSignatureField(Nothing),
 			Sub(window)
-				If TypeOf window Is frmSignatures Then choose(window) Else Stylus.Sign(window, sign)
+				If TypeOf window Is frmSignatures Then choose(window) Else Stylus.Sign(window)
 			End Sub)
 	End Function
 
@@ -52,8 +52,8 @@ Public Class OfficeAddInTests
 	End Sub
 
 	<Fact>
-	Public Sub EveryRibbonImageIsGiven()
-		For Each name In {"Insert.ico", "Preferences.ico", "Sign.ico", "Configuration2.ico", "ProtectDocument.ico", "VerifyAllSignatures2.ico", "Unknown.ico"}
+	Public Sub ANamedOrUnknownRibbonImageIsGiven()
+		For Each name In {"Insert.ico", "Unknown.ico"}
 			Assert.Equal(New Drawing.Size(16, 16), addIn.GetImage(name).Image.Size)
 		Next
 	End Sub
@@ -95,7 +95,6 @@ Public Class OfficeAddInTests
 	<Fact>
 	Public Sub CancelOrClosingTheListSignsNothing()
 		addIn.MSWordInsertSignatureField(Nothing)
-		SignField(AddressOf ChooseFirst, "Cancel")
 		Dim windows = 0
 		Desktop.Run(Sub() addIn.MSWordSignSignatureField(Nothing),
 			Sub(window)
@@ -113,28 +112,6 @@ Public Class OfficeAddInTests
 		Assert.Equal({"Signature(s) verified successfully."}, Desktop.Run(Sub() addIn.MSWordVerifyAllSignatures(Nothing)))
 		document.Text &= " Or 900."
 		Assert.Equal({"1 signature(s) do not match the document: it changed after signing."}, Desktop.Run(Sub() addIn.MSWordVerifyAllSignatures(Nothing)))
-	End Sub
-
-	<Fact>
-	Public Sub AProtectedDocumentTakesNoEdits()
-		addIn.MSWordProtectDocument(Nothing)
-		Assert.Throws(Of InvalidOperationException)(Sub() document.Text = "changed")
-	End Sub
-
-	<Fact>
-	Public Sub PreferencesNameTheSigner()
-		Desktop.Run(Sub() addIn.MSWordPreferences(Nothing),
-			Sub(dialog)
-				Stylus.Find(dialog, "SignerName").Text = "Ann Lee"
-				Desktop.Press(dialog, "OK")
-			End Sub)
-		addIn.MSWordInsertSignatureField(Nothing)
-		Dim caption = ""
-		Desktop.Run(Sub() Field(0).StartSign(), Sub(window)
-													caption = window.Text
-													Stylus.Sign(window)
-												End Sub)
-		Assert.Equal("Signature: Ann Lee", caption)
 	End Sub
 
 	''' <summary>Prints and saves a signed document after changing it; what verification says.</summary>

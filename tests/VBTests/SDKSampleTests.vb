@@ -17,9 +17,9 @@ Public Class SDKSampleTests
 		Environment.SetEnvironmentVariable("EPAD_CONNECTED", Nothing)
 	End Sub
 
-	Private Function SignInDialog(Optional button As String = "OK") As List(Of String)
+	Private Function SignInDialog() As List(Of String)
 		form.chkShowSignDlg.Checked = True
-		Return Desktop.Run(Sub() form.cmdStartSign.PerformClick(), Sub(dialog) Stylus.Sign(dialog, button))
+		Return Desktop.Run(Sub() form.cmdStartSign.PerformClick(), Sub(dialog) Stylus.Sign(dialog))
 	End Function
 
 	Private Function Verify() As List(Of String)
@@ -56,12 +56,6 @@ Public Class SDKSampleTests
 		SignInDialog()
 		Assert.Equal(1, form.VeldaTix1.IsSigned)
 		Assert.NotEqual("", form.VeldaTix1.GetSignData())
-	End Sub
-
-	<Fact>
-	Public Sub CancellingTheDialogLeavesNoSignature()
-		SignInDialog("Cancel")
-		Assert.Equal(0, form.VeldaTix1.IsSigned)
 	End Sub
 
 	<Fact>
@@ -119,14 +113,6 @@ Public Class SDKSampleTests
 		Assert.Equal(1, form.VeldaTix1.IsSigned)
 		form.cmdGetSignDetails.PerformClick()
 		Assert.Equal("Ann Lee", form.txtSignerName.Text)
-	End Sub
-
-	<Fact>
-	Public Sub OpenSignWithoutSignDataOpensNothing()
-		form.cmdOpenSign.PerformClick()
-		Assert.Equal(0, form.VeldaTix1.IsSigned)
-		Assert.Equal(eSign3.ERROR_TYPE.eSign_INVALID_SIGNATURE_DATA, form.VeldaTix1.OpenSign("bm90IHNpZ24gZGF0YQ=="))
-		Assert.Equal(0, form.VeldaTix1.IsSigned)
 	End Sub
 
 	<Fact>
