@@ -166,6 +166,7 @@ Partial Class frmSections
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.CancelButton = Me.cmdCancel
+        Me.Text = "Authenticate"
         Me.ClientSize = New System.Drawing.Size(276, 255)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdCancel)
@@ -183,7 +184,6 @@ Partial Class frmSections
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Authenticate"
         Me.fraAuthenticate.ResumeLayout(False)
         Me.ResumeLayout(False)
 

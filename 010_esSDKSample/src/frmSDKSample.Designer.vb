@@ -682,6 +682,7 @@ Partial Class frmSDKSample
         '
         Me.lblConnectedDevices.AutoSize = True
         Me.lblConnectedDevices.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblConnectedDevices.UseCompatibleTextRendering = True
         Me.lblConnectedDevices.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblConnectedDevices.Location = New System.Drawing.Point(373, 320)
         Me.lblConnectedDevices.Name = "lblConnectedDevices"

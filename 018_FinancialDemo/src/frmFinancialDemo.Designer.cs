@@ -155,7 +155,7 @@ namespace FinancialDemo
             // 
             // lblContactMessage
             // 
-            this.lblContactMessage.AutoSize = true;
+            this.lblContactMessage.AutoSize = false;
             this.lblContactMessage.Font = new System.Drawing.Font("Verdana", 9.75F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
             this.lblContactMessage.Location = new System.Drawing.Point(37, 13);
             this.lblContactMessage.MaximumSize = new System.Drawing.Size(400, 0);
@@ -207,7 +207,7 @@ namespace FinancialDemo
             // 
             // label5
             // 
-            this.label5.AutoSize = true;
+            this.label5.AutoSize = false;
             this.label5.Font = new System.Drawing.Font("Verdana", 9.75F, System.Drawing.FontStyle.Bold);
             this.label5.Location = new System.Drawing.Point(100, 17);
             this.label5.MaximumSize = new System.Drawing.Size(300, 0);
