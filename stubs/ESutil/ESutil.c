@@ -17,6 +17,7 @@ typedef struct {
 /* Contexts are not capped: the table grows as handles are asked for. */
 static md5_context **contexts;
 static int capacity;
+static int first_free; /* every slot below it is in use */
 
 static const uint32_t sines[64] = {
     0xd76aa478, 0xe8c7b756, 0x242070db, 0xc1bdceee, 0xf57c0faf, 0x4787c62a, 0xa8304613, 0xfd469501,
@@ -69,7 +70,7 @@ void MD5_Reset(int handle) {
 
 /* Returns a handle from 1 up, or 0 when out of memory. */
 int MD5_Create(void) {
-    int i = 0;
+    int i = first_free;
     while (i < capacity && contexts[i]) i++;
     if (i == capacity) {
         int grown = capacity ? 2 * capacity : 256;
@@ -81,6 +82,7 @@ int MD5_Create(void) {
     }
     contexts[i] = malloc(sizeof(md5_context));
     if (!contexts[i]) return 0;
+    first_free = i + 1;
     MD5_Reset(i + 1);
     return i + 1;
 }
@@ -114,6 +116,7 @@ void MD5_Destroy(int handle) {
     if (context(handle)) {
         free(contexts[handle - 1]);
         contexts[handle - 1] = NULL;
+        if (handle - 1 < first_free) first_free = handle - 1;
     }
 }
 
