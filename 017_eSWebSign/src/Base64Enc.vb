@@ -118,7 +118,7 @@ Module Base64Enc
             j = j + 3
         Next i
         Dim iEnd As Integer
-        iEnd = IIf(Digits(ByteCount - 1) = 64, IIf(Digits(ByteCount - 2) = 64, 2, 1), 0)
+        If ByteCount > 0 Then iEnd = IIf(Digits(ByteCount - 1) = 64, IIf(Digits(ByteCount - 2) = 64, 2, 1), 0)
         If iEnd Then
             ReDim Preserve tmpRet(NumBytesss - 1 - iEnd)
         End If

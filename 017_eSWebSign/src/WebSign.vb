@@ -56,11 +56,11 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
                 MD5_Final(ContentMD5, ContextMD5Index)
 
                 bMatch = True
-                Dim lastBit As Boolean
+                Dim lastBit As Boolean = True
                 For ByteIndex = 0 To 15
                     bMatch = bMatch And (ContentMD5(ByteIndex) = signpack(ByteIndex + 49))
 
-                    lastBit = (signpack(ByteIndex + 49) = 0)
+                    lastBit = lastBit And (signpack(ByteIndex + 49) = 0)
                     SignHex = SignHex & VB6.Format(Hex(signpack(ByteIndex + 49)), "@@")
                     ContentHex = ContentHex & VB6.Format(Hex(ContentMD5(ByteIndex)), "@@")
                 Next
@@ -75,6 +75,8 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
             Else
                 VerifyDocument1 = 2 '署名バージョン不一致
             End If
+        Else
+            VerifyDocument1 = 4
         End If
         SignHex = Replace(SignHex, " ", "0")
         ContentHex = Replace(ContentHex, " ", "0")
@@ -95,6 +97,7 @@ errHnd:
         Dim bytes() As Byte
         bytes = DecodeBase64String(ImageString)
 
+        System.IO.File.Delete(ImageFilename)
         FileOpen(1, ImageFilename, OpenMode.Binary)
         FilePut(1, bytes)
         FileClose(1)
@@ -103,6 +106,7 @@ errHnd:
         Exit Function
 
 errHnd:
+        FileClose(1)
         CreateImageFile = False
 
     End Function

@@ -25,6 +25,8 @@ Public Class WebSignTests
 		Dim signData = SignedOver(Form)
 		Assert.Equal(0S, webSign.VerifyDocument(Form, signData))
 		Assert.Equal(1S, webSign.VerifyDocument("Name=Ann Lee&Amount=900", signData))
+		' The MD5 of this text ends in a zero byte.
+		Assert.Equal(0S, webSign.VerifyDocument("Name=Ann Lee&Amount=244", SignedOver("Name=Ann Lee&Amount=244")))
 	End Sub
 
 	<Fact>
@@ -44,6 +46,7 @@ Public Class WebSignTests
 	<Fact>
 	Public Sub GarbageSignDataIsAnError()
 		Assert.Equal(4S, webSign.VerifyDocument(Form, "bm90IHNpZ24gZGF0YQ=="))
+		Assert.Equal(4S, webSign.VerifyDocument(Form, ""))
 	End Sub
 
 	<Fact>
@@ -51,8 +54,10 @@ Public Class WebSignTests
 		SignedOver(Form)
 		Dim imageData = capture.GetImageData(120, 60, eSign3.FILETYPE.BMP, 100, 0)
 		Dim file = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bmp")
+		IO.File.WriteAllBytes(file, New Byte(100000) {})
 		Assert.True(webSign.CreateImageFile(file, imageData))
 		Assert.Equal(Convert.FromBase64String(imageData), webSign.DecodeBase64String(imageData))
+		Assert.Equal(Convert.FromBase64String(imageData), IO.File.ReadAllBytes(file))
 		Using image As New Drawing.Bitmap(file)
 			Assert.Equal(New Drawing.Size(120, 60), image.Size)
 		End Using
