@@ -89,8 +89,8 @@ Public Class eSignExcel
             Dim ActIndex As Short
             ActIndex = instexcel.ActiveWorkbook.ActiveSheet.Index
             'going to another sheet and back again
-            instexcel.ActiveWorkbook.Worksheets(GetOtherSheet(ActIndex)).Activate()
-            instexcel.ActiveWorkbook.Worksheets(ActIndex).Activate()
+            instexcel.ActiveWorkbook.Sheets(GetOtherSheet(ActIndex)).Activate()
+            instexcel.ActiveWorkbook.Sheets(ActIndex).Activate()
         ElseIf instexcel.ActiveWorkbook.Sheets.Count = 1 Then
             Dim disp As Boolean
             Dim cnt As Short
@@ -191,6 +191,7 @@ l0:
             End If
 
             MD5_Final(First_Hash, HCon)
+            MD5_Destroy(HCon)
 
             SignObj.GrabBytes(First_Hash)
 
@@ -321,8 +322,8 @@ l0:
                     End If
 
                     'code for font color check
-                    If Not IsDBNull(RowObj.Cells(i, k).Font.Color) Then
-                        DoUpdate(RowObj.Cells(i, k).Font.Color)
+                    If Not IsDBNull(RowObj.Font.Color) Then
+                        DoUpdate(RowObj.Font.Color)
                     End If
                 Next
             Next
@@ -433,7 +434,7 @@ l0:
                     Sers = ChtObj.Chart.SeriesCollection.Item(1)
                     ChartIndex = Sers.Values
                     For j = 1 To UBound(ChartIndex)
-                        Orgi = s & ChartIndex(j)
+                        Orgi = Orgi & ChartIndex(j)
                     Next
                 Else
                     For SerCollCount = 1 To ChtObj.Chart.SeriesCollection.Count
@@ -502,7 +503,7 @@ l0:
                                         TempShowShapeValueText = TempShowShapeValueText & " " & wks.Shapes.Item(ShapeIndex).TextFrame.Characters.Text
                                         DoUpdate(TempShowShapeValueText)
                                     End If
-                                    On Error GoTo 0
+                                    On Error GoTo l0
                                 End If
                             End If
                         End If

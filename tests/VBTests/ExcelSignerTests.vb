@@ -98,6 +98,14 @@ Public Class ExcelSignerTests
 	End Sub
 
 	<Fact>
+	Public Sub ASignatureSeesAChangedFontColour()
+		Insert(AddressOf WholeWorkbook)
+		Sign(Control())
+		book.Worksheets.Item(1).Cells(2, 2).Font.Color = 255
+		Assert.Equal(1, Control().VerifyDocument())
+	End Sub
+
+	<Fact>
 	Public Sub ASignatureOverChosenSheetsSeesOnlyTheirChanges()
 		Insert(Sub(dialog) Choose(dialog, 1))
 		Sign(Control())
