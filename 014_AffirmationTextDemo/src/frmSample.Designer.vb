@@ -12,6 +12,8 @@
 			If Not components Is Nothing Then
 				components.Dispose()
 			End If
+			AxesCapture1.Dispose()
+			AxPad1.Dispose()
 		End If
 		MyBase.Dispose(Disposing)
 	End Sub

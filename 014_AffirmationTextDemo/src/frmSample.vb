@@ -61,6 +61,13 @@ Friend Class frmSample
 	End Sub
 	
 	''' <summary>
+	''' The print size is chosen only while Start is enabled, so a running session keeps its size.
+	''' </summary>
+	Private Sub cmdStart_EnabledChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdStart.EnabledChanged
+		Frame1.Enabled = cmdStart.Enabled
+	End Sub
+	
+	''' <summary>
 	''' The pad screens split this text mid-sentence. Joined in order, the pages of each print size
 	''' give back this string.
 	''' </summary>

@@ -53,9 +53,11 @@ Public Class AffirmationTextTests
 	<Fact>
 	Public Sub DoneClosesThePadAndSignsInTheBox()
 		PageThrough()
+		Assert.False(form.optMedium.Enabled)
 		Stylus.TapPad("Done")
 		Assert.False(Stylus.Pad.Visible)
 		Assert.True(form.cmdStart.Enabled)
+		Assert.True(form.optMedium.Enabled)
 		Stylus.Scribble(form.esCapture1.Controls(0))
 		Assert.Equal(1, form.esCapture1.IsSigned)
 	End Sub
