@@ -15,8 +15,7 @@ Friend Class frmSample
     End Sub
 
     Private Sub cmdStart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdStart.Click
-        ' Any failing call below is skipped silently, so Start can stay disabled if a call after
-        ' OpenConnection fails.
+        ' Any failing call below is skipped silently; Start is enabled again if one fails.
         On Error Resume Next
 
         cmdStart.Enabled = False
@@ -41,6 +40,7 @@ Friend Class frmSample
           Pad1.TextAlignment = cmbta1.SelectedIndex
           ' Screen id 1001 must match the check in Pad1_OnHandleData, which then pushes screen 2.
           Pad1.CreateScreen(cmbst1.SelectedIndex, cmbb1.SelectedIndex, txtq1.Text, cmbfs1.SelectedIndex, 1001)
+          If Err.Number <> 0 Then cmdStart.Enabled = True
            
         Else
             cmdStart.Enabled = True
@@ -117,7 +117,10 @@ Friend Class frmSample
                           picPaper.ClientRectangle.Width, picPaper.ClientRectangle.Height)
 
             Dim newImage As New FileStream(My.Application.Info.DirectoryPath & "\Paper.bmp", FileMode.Open, FileAccess.Read)
-            picPaper.Image = Image.FromStream(newImage)
+            ' A copy, since an image read from a stream needs the stream for as long as it lives.
+            Using loaded As Image = Image.FromStream(newImage)
+                picPaper.Image = New Bitmap(loaded)
+            End Using
             newImage.Close()
 
             Pad1.ClearEventRects()

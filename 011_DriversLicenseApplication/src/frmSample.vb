@@ -376,7 +376,9 @@ ErrHandler:
 
                 FS1 = New System.IO.FileStream(My.Application.Info.DirectoryPath & "\date1.bmp", IO.FileMode.Open, IO.FileAccess.Read)
 
-                picDate1.Image = Image.FromStream(FS1)
+                Using loaded As Image = Image.FromStream(FS1)
+                    picDate1.Image = New Bitmap(loaded)
+                End Using
                 FS1.Close()
 
                 ' Remove the date ink and the ink region before the question screen loads.
@@ -397,7 +399,9 @@ ErrHandler:
 
                 FS2 = New System.IO.FileStream(My.Application.Info.DirectoryPath & "\date2.bmp", IO.FileMode.Open, IO.FileAccess.Read)
 
-                picDate2.Image = Image.FromStream(FS2)
+                Using loaded As Image = Image.FromStream(FS2)
+                    picDate2.Image = New Bitmap(loaded)
+                End Using
                 FS2.Close()
 
                 Pad1.Clear(0, 0)
