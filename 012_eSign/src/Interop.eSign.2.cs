@@ -245,8 +245,9 @@ namespace eSign {
 
         /// <summary>
         /// These explicit implementations repeat the public members for the v5, v6 and v7
-        /// interfaces. When a shared member changes, all copies must change in step, or calls made
-        /// through an interface will disagree with calls made on the class.
+        /// interfaces, and the properties for v10. When a shared member changes, all copies must
+        /// change in step, or calls made through an interface will disagree with calls made on the
+        /// class.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         extern void eSign.eSignControl___v5.StartSign();
@@ -403,6 +404,32 @@ namespace eSign {
 
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         extern int eSign.eSignControl___v7.VerifyDocument();
+
+        extern string eSign.eSignControl___v10.AppID {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [param: System.Runtime.InteropServices.In, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
+            set;
+        }
+
+        extern string eSign.eSignControl___v10.eSignID { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] get; }
+
+        extern string eSign.eSignControl___v10.TagData {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [param: System.Runtime.InteropServices.In, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
+            set;
+        }
+
+        extern _HashType eSign.eSignControl___v10.HashType {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [param: System.Runtime.InteropServices.In]
+            set;
+        }
+
+        extern string eSign.eSignControl___v10.HashData {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [param: System.Runtime.InteropServices.In, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
+            set;
+        }
 
         /// <summary>
         /// SaveToFile and GetParent are exposed through v7 only among the versioned interfaces.

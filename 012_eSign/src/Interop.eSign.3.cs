@@ -13,6 +13,16 @@ namespace eSign {
     [ComImport()]
     public interface eSignControl___v10 : eSignControl___v9 {
         
+        [DispId(1)]
+        string AppID {
+            // This mirrors the AppID setter, which has DispId 1.
+            [DispId(1)]
+            [param: In()]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+            set;
+        }
+        
         /// <summary>
         ///  Shows the floating sign panel
         /// </summary>
@@ -99,6 +109,44 @@ namespace eSign {
         [DispId(10)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void GetSignAppearances([Out()] out int Date, [Out()] out int Location, [Out()] out int Logo, [Out()] out int Name, [Out()] out int bReserved, [Out()] out int Labels);
+        
+        [DispId(11)]
+        string eSignID {
+            // This mirrors the eSignID getter, which has DispId 11.
+            [DispId(11)]
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            get;
+        }
+        
+        [DispId(12)]
+        string TagData {
+            // This mirrors the TagData setter, which has DispId 12.
+            [DispId(12)]
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+            [param: In()]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            set;
+        }
+        
+        [DispId(13)]
+        _HashType HashType {
+            // This mirrors the HashType setter, which has DispId 13.
+            [DispId(13)]
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+            [param: In()]
+            set;
+        }
+        
+        [DispId(14)]
+        string HashData {
+            // This mirrors the HashData setter, which has DispId 14.
+            [DispId(14)]
+            [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+            [param: In()]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            set;
+        }
         
         /// <summary>
         ///  Validate signatures in the PDF document. The valdidation is done in the backend SignServer
