@@ -853,7 +853,7 @@ namespace FinancialDemo
         /// </summary>
         public void stopSlicks()
         {
-            Slide_Thread.Abort();
+            Slide_Thread?.Abort();
             if (CurScreenSlicks == CurScreenTypeSlicks.Splash)
             {
                 tmrCycleSlicks.Enabled = false;
