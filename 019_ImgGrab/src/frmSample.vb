@@ -31,19 +31,19 @@ Friend Class frmSample
 	Dim intCurRecord As Integer
 	Dim ExistingRecord As Boolean
 	Private Structure BrowseInfo
-		Dim hWndOwner As Long
-		Dim pIDLRoot As Long
-		Dim pszDisplayName As Long
-		Dim lpszTitle As Long
-		Dim ulFlags As Long
-		Dim lpfnCallback As Long
-		Dim lParam As Long
-		Dim iImage As Long
+		Dim hWndOwner As IntPtr
+		Dim pIDLRoot As IntPtr
+		Dim pszDisplayName As IntPtr
+		Dim lpszTitle As IntPtr
+		Dim ulFlags As Integer
+		Dim lpfnCallback As IntPtr
+		Dim lParam As IntPtr
+		Dim iImage As Integer
 	End Structure
 	
 	Const MAX_PATH As Short = 255
-	Private Declare Function SHBrowseForFolder Lib "shell32" Alias "SHBrowseForFolder" (ByVal lpbi As BrowseInfo) As Long
-	Private Declare Function SHGetPathFromIDList Lib "shell32" Alias "SHGetPathFromIDList" (ByVal pidList As Long, ByVal lpBuffer As String) As Long
+	Private Declare Function SHBrowseForFolder Lib "shell32" Alias "SHBrowseForFolder" (ByRef lpbi As BrowseInfo) As IntPtr
+	Private Declare Function SHGetPathFromIDList Lib "shell32" Alias "SHGetPathFromIDList" (ByVal pidList As IntPtr, ByVal lpBuffer As String) As Long
 	Private Declare Function lstrcat Lib "kernel32"  Alias "lstrcatA"(ByVal lpString1 As String, ByVal lpString2 As String) As Long
     ''' <summary>
     ''' The ActiveX capture control and the shell folder dialog need a single-threaded apartment.
@@ -414,9 +414,8 @@ Friend Class frmSample
         For sp1 = 0 To p1
             cmbProviders.Items.Add(sp2(sp1))
         Next
-        ' UBound above 0 means two or more devices. With exactly one device nothing is
-        ' preselected, and the provider text stays empty until the user picks one.
-        If p1 > 0 Then
+        ' UBound is -1 with no device; otherwise the first one is preselected.
+        If p1 >= 0 Then
             cmbProviders.SelectedIndex = 0
             'attach a tooltip for the selected ePad Type - Issue 11.
             ToolTip1.SetToolTip(cmbProviders, cmbProviders.Text)
@@ -444,6 +443,7 @@ Friend Class frmSample
             Dim mem As New System.IO.MemoryStream(SignImgBytes.Length)
             Dim imgSign As Image
             mem.Write(SignImgBytes, 0, SignImgBytes.Length)
+            mem.Position = 0
             ' GDI+ needs the source stream open for as long as the image lives, so mem is left
             ' undisposed while picSign holds the image.
             imgSign = Image.FromStream(mem)
