@@ -212,6 +212,7 @@ Public Class frmSDKSample
         gSource = CreateGraphics()
         Dim sz As Size = Me.Size
         ' Passing the screen Graphics gives the bitmap the screen's resolution.
+        If memImage IsNot Nothing Then memImage.Dispose()
         memImage = New Bitmap(sz.Width, sz.Height, gSource)
 
         ' Get the bitmap's graphics context.
@@ -229,6 +230,8 @@ Public Class frmSDKSample
         ' Free GDI resources.
         gSource.ReleaseHdc(hSourceDC)
         gDest.ReleaseHdc(hDestDC)
+        gSource.Dispose()
+        gDest.Dispose()
     End Sub
 
     Private Sub cmdGetSignData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetSignData.Click
@@ -399,9 +402,10 @@ Public Class frmSDKSample
     End Sub
 
     Private Sub CmdColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdColor.Click
-        CDialog.ShowDialog()
-        ' Cancel leaves CDialog.Color as it was, so the last picked colour is applied again.
-        txtColor.BackColor = CDialog.Color
+        ' Cancel leaves the colour shown as it is.
+        If CDialog.ShowDialog() = DialogResult.OK Then
+            txtColor.BackColor = CDialog.Color
+        End If
 
     End Sub
 
