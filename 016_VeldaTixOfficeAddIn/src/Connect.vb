@@ -58,8 +58,7 @@ Imports Microsoft.Office.Core
         Dim obj
         On Error GoTo ErrorHandler
         ' Late-bound creation of the installed signing component. Error 429 means the class could
-        ' not be created. Unlike the other buttons, any other error here ends the sub without a
-        ' message.
+        ' not be created.
         obj = CreateObject("esWord.eSignWord")
         If Not obj Is Nothing Then
             obj.SetMSWordObject(Me.WordApp)
@@ -69,8 +68,11 @@ Imports Microsoft.Office.Core
         Exit Sub
 
         ErrorHandler:
-        If Err.Number = 429 Then _
-        MsgBox("Some of the components of VeldaTix Desktop are not installed properly." & vbCrLf & "Run the VeldaTix Desktop setup again and repair the installation.", vbInformation, "VeldaTix")
+        If Err.Number = 429 Then
+            MsgBox("Some of the components of VeldaTix Desktop are not installed properly." & vbCrLf & "Run the VeldaTix Desktop setup again and repair the installation.", vbInformation, "VeldaTix")
+        Else
+            MsgBox(Err.Number & " : : " & Err.Description, vbInformation, "VeldaTix")
+        End If
     End Sub
 
     Public Sub MSWordSignSignatureField(ByVal control As Microsoft.Office.Core.IRibbonControl)

@@ -13,6 +13,7 @@ Module basUtil
         If Not CBool(isUserKey Is Nothing) Then
             ' An absent value under an existing key sets KeyVal to Nothing.
             KeyVal = CType(isUserKey.GetValue(SubKeyRef), String)
+            isUserKey.Close()
         Else
             KeyVal = "False"
         End If
