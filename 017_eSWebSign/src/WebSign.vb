@@ -54,6 +54,7 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
                     MD5_Update(ContextMD5Index, Bytes, UBound(Bytes) + 1)
                 End If
                 MD5_Final(ContentMD5, ContextMD5Index)
+                MD5_Destroy(ContextMD5Index)
 
                 bMatch = True
                 Dim lastBit As Boolean = True
