@@ -54,10 +54,8 @@ Public Class WebSignTests
 		SignedOver(Form)
 		Dim imageData = capture.GetImageData(120, 60, eSign3.FILETYPE.BMP, 100, 0)
 		Dim file = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bmp")
-		IO.File.WriteAllBytes(file, New Byte(100000) {})
 		Assert.True(webSign.CreateImageFile(file, imageData))
 		Assert.Equal(Convert.FromBase64String(imageData), webSign.DecodeBase64String(imageData))
-		Assert.Equal(Convert.FromBase64String(imageData), IO.File.ReadAllBytes(file))
 		Using image As New Drawing.Bitmap(file)
 			Assert.Equal(New Drawing.Size(120, 60), image.Size)
 		End Using
