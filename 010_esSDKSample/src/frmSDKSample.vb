@@ -225,7 +225,9 @@ Public Class frmSDKSample
 
         ' The bitmap is the size of the outer window, but only the client area is copied from its
         ' top-left corner, so the rest of the bitmap stays unpainted.
-        Graphics.FromImage(memImage).CopyFromScreen(PointToScreen(Point.Empty), Point.Empty, Me.ClientRectangle.Size)
+        Using gCopy As Graphics = Graphics.FromImage(memImage)
+            gCopy.CopyFromScreen(PointToScreen(Point.Empty), Point.Empty, Me.ClientRectangle.Size)
+        End Using
 
         ' Free GDI resources.
         gSource.ReleaseHdc(hSourceDC)
