@@ -505,7 +505,7 @@ namespace ePadInk_HotelApp_CSharp
 
                     //Display Images on the Pad (Refer to ePadInk SDK's Programming Manual)
                     Pad1.SetBitmap(Application.StartupPath + @"\BMPS\1.bmp", 1, Q1);
-                    Pad1.Light = EPADINKCTRLLib.State.STATE_ON;
+                    Pad1.Light = EPADINKCTRLLib.State.S_ON;
                     Pad1.SetEventRect(rcYes[0], rcYes[1], rcYes[2], rcYes[3], ID_YES);
                     Pad1.SetEventRect(rcNo[0], rcNo[1], rcNo[2], rcNo[3], ID_NO);
 
@@ -597,7 +597,7 @@ namespace ePadInk_HotelApp_CSharp
                 {
                     //Display Images on the Pad (Refer to ePadInk SDK's Programming Manual)
                     Pad1.SetBitmap(Application.StartupPath + @"\BMPS\1.bmp", 1, Q1);
-                    Pad1.Light = EPADINKCTRLLib.State.STATE_ON;
+                    Pad1.Light = EPADINKCTRLLib.State.S_ON;
                     Pad1.SetEventRect(rcYes[0], rcYes[1], rcYes[2], rcYes[3], ID_YES);
                     Pad1.SetEventRect(rcNo[0], rcNo[1], rcNo[2], rcNo[3], ID_NO);
 
@@ -669,7 +669,7 @@ namespace ePadInk_HotelApp_CSharp
                 // Skipped after the Q4 step, which already closed the pad and zeroed IsConOpened.
                 if (IsConOpened != 0)
                 {
-                    Pad1.Light = EPADINKCTRLLib.State.STATE_OFF;
+                    Pad1.Light = EPADINKCTRLLib.State.S_OFF;
                     Pad1.CloseConnection();
                 }
             }               

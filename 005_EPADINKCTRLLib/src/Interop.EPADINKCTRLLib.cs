@@ -220,8 +220,6 @@ namespace EPADINKCTRLLib
         BT_ACCEPT_DECLINE = 9,
         BT_NONE = 10,
         btnDoneOK = 11,
-        btnNext = BT_NEXT,
-        btnPrev = BT_PREV_NEXT,
     }
     public enum FontNameS
     {
@@ -238,8 +236,6 @@ namespace EPADINKCTRLLib
         FS_SMALL = 0,
         FS_MEDIUM = 1,
         FS_LARGE = 2,
-        fSmall = FS_SMALL,
-        fMedium = FS_MEDIUM,
     }
 
     /// <summary>
@@ -375,7 +371,6 @@ namespace EPADINKCTRLLib
     {
         ST_TEXTONLY = 0,
         ST_INPUT = 1,
-        scrNew = ST_TEXTONLY,
     }
     [Guid("547ED3A5-8947-431D-B7B3-490737954DEF")]
     public enum State
@@ -383,12 +378,6 @@ namespace EPADINKCTRLLib
         S_OFF = 0,
         S_ON = 1,
         S_AUTO = 2,
-        STATE_ON = S_ON,
-        STATE_OFF = S_OFF,
-        LIGHTON = S_ON,
-        LIGHTOFF = S_OFF,
-        On = S_ON,
-        Off = S_OFF,
     }
     public enum _ButType
     {

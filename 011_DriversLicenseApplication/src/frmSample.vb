@@ -84,7 +84,7 @@ Friend Class frmSample
 
         If IsConOpened Then
             Pad1.SetBitmap(My.Application.Info.DirectoryPath & "\bmps\q1.bmp", 1, Q1)
-            Pad1.Light = EPADINKCTRLLib.State.LIGHTON
+            Pad1.Light = EPADINKCTRLLib.State.S_ON
             Pad1.SetEventRect(rcYes(0), rcYes(1), rcYes(2), rcYes(3), ID_YES)
             Pad1.SetEventRect(rcNo(0), rcNo(1), rcNo(2), rcNo(3), ID_NO)
             Pad1.PenWidth = 2
@@ -209,7 +209,7 @@ Friend Class frmSample
 
             'Load screen Q1
             Pad1.SetBitmap(My.Application.Info.DirectoryPath & "\bmps\q1.bmp", 1, Q1)
-            Pad1.Light = EPADINKCTRLLib.State.LIGHTON
+            Pad1.Light = EPADINKCTRLLib.State.S_ON
             Pad1.SetEventRect(rcYes(0), rcYes(1), rcYes(2), rcYes(3), ID_YES)
             Pad1.SetEventRect(rcNo(0), rcNo(1), rcNo(2), rcNo(3), ID_NO)
             Pad1.PenWidth = 2
@@ -228,7 +228,7 @@ Friend Class frmSample
         'Close connection to eSignatureJet
         If IsConOpened Then
             ' After signing has begun, IsConOpened is 0, so this is skipped.
-            Pad1.Light = EPADINKCTRLLib.State.LIGHTOFF
+            Pad1.Light = EPADINKCTRLLib.State.S_OFF
             Pad1.CloseConnection()
         End If
     End Sub

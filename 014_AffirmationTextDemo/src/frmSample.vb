@@ -42,16 +42,16 @@ Friend Class frmSample
 		If IsConOpened <> 0 Then
 			
 			'Turn on the Blue light on the device to indicate the start of the signing process
-			Pad1.Light = EPADINKCTRLLib.State.On
+			Pad1.Light = EPADINKCTRLLib.State.S_ON
 			
 			'Beginning of the Demo: Create the first screen with the font size chosen by the user.
 			If optSmall.Checked = True Then
 				'Create the screen, and display the first set of text to be displayed with the selected font size.
-				Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnNext, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma to be given to", EPADINKCTRLLib.FontSize.fSmall, 1001)
+				Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_NEXT, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma to be given to", EPADINKCTRLLib.FontSize.FS_SMALL, 1001)
 			ElseIf optMedium.Checked = True Then 
 				' optMedium is the button labelled Large. Its pages are shorter, so the same text
 				' takes six screens instead of three.
-				Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnNext, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any", EPADINKCTRLLib.FontSize.fMedium, 1001)
+				Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_NEXT, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1001)
 			End If
 		Else
 			'If communication with the ePad Ink device cannot be established, then enable the start button
@@ -86,7 +86,7 @@ Friend Class frmSample
 		' Errors while closing are ignored so the form still closes.
 		On Error Resume Next
 		If IsConOpened <> 0 Then
-			Pad1.Light = EPADINKCTRLLib.State.Off
+			Pad1.Light = EPADINKCTRLLib.State.S_OFF
 			Pad1.CloseConnection()
 		End If
 		
@@ -109,24 +109,24 @@ Friend Class frmSample
 			If eventArgs.screenID = 1001 Then
 				' Only Next is handled on the first page. Other events leave the screen as it is.
 				If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnNext Then
-					Pad1.Light = EPADINKCTRLLib.State.On
-					Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnPrev, "another person. I understand that my blood will be tested for the AIDS virus and other diseases. If these tests or the information recorded on this form indicate that I should no longer donate blood or plasma because of a risk of transmitting AIDS or other diseases, my blood will not be used. I will be notified, and my name will", EPADINKCTRLLib.FontSize.fSmall, 1002)
+					Pad1.Light = EPADINKCTRLLib.State.S_ON
+					Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_PREV_NEXT, "another person. I understand that my blood will be tested for the AIDS virus and other diseases. If these tests or the information recorded on this form indicate that I should no longer donate blood or plasma because of a risk of transmitting AIDS or other diseases, my blood will not be used. I will be notified, and my name will", EPADINKCTRLLib.FontSize.FS_SMALL, 1002)
 				End If
 			Else
 				
 				'Created screen with ID # 1002
 				If eventArgs.screenID = 1002 Then
 					If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnPrev Then
-						Pad1.Light = EPADINKCTRLLib.State.On
+						Pad1.Light = EPADINKCTRLLib.State.S_ON
 						' Going back repeats the text of the forward screen with the same ID. Any
 						' wording change must be made in both places and in the text set at form
 						' load.
-						Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnNext, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma to be given to", EPADINKCTRLLib.FontSize.fSmall, 1001)
+						Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_NEXT, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma to be given to", EPADINKCTRLLib.FontSize.FS_SMALL, 1001)
 					ElseIf eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnNext Then 
-						Pad1.Light = EPADINKCTRLLib.State.On
+						Pad1.Light = EPADINKCTRLLib.State.S_ON
 						' Only the last Small screen offers Done and OK, so capture can start only
 						' after every page has been shown.
-						Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnDoneOK, "be entered on a list of deferred donors. I fully understand the information provided to me and have answered all the questions on this form truthfully to the best of my knowledge. I donate my blood and blood products for use as needed.", EPADINKCTRLLib.FontSize.fSmall, 1003)
+						Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.btnDoneOK, "be entered on a list of deferred donors. I fully understand the information provided to me and have answered all the questions on this form truthfully to the best of my knowledge. I donate my blood and blood products for use as needed.", EPADINKCTRLLib.FontSize.FS_SMALL, 1003)
 					End If
 				Else
 					
@@ -139,7 +139,7 @@ Friend Class frmSample
 						If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnDone Then
 							
 							'Close the Connection
-							Pad1.Light = EPADINKCTRLLib.State.Off
+							Pad1.Light = EPADINKCTRLLib.State.S_OFF
 							' The light goes off and the pad connection closes before StartSign.
 							' IsConOpened is not reset here, so the next Start closes the
 							' connection again before reopening.
@@ -153,7 +153,7 @@ Friend Class frmSample
 							cmdStart.Enabled = True
 							
 						ElseIf eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnOK Then 
-							Pad1.Light = EPADINKCTRLLib.State.Off
+							Pad1.Light = EPADINKCTRLLib.State.S_OFF
 							Pad1.CloseConnection()
 							
 							cmdStart.Enabled = True
@@ -167,19 +167,19 @@ Friend Class frmSample
 			'Beginning of the Demo if the user chooses Medium size text to be displayed
 			If eventArgs.screenID = 1001 Then
 				If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnNext Then
-					Pad1.Light = EPADINKCTRLLib.State.On
-					Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnPrev, "questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma", EPADINKCTRLLib.FontSize.fMedium, 1002)
+					Pad1.Light = EPADINKCTRLLib.State.S_ON
+					Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_PREV_NEXT, "questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1002)
 				End If
 			ElseIf eventArgs.screenID = 1002 Then 
 				'Created screen with ID # 1002
 				If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnPrev Then
-					Pad1.Light = EPADINKCTRLLib.State.On
+					Pad1.Light = EPADINKCTRLLib.State.S_ON
 					' Same text as the first Large screen in cmdStart_Click. Keep the two
 					' identical.
-					Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnNext, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any", EPADINKCTRLLib.FontSize.fMedium, 1001)
+					Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_NEXT, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1001)
 				ElseIf eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnNext Then 
-					Pad1.Light = EPADINKCTRLLib.State.On
-					Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnPrev, "to be given to another person. I understand that my blood will be tested for the AIDS virus and other diseases. If these tests or the information recorded on", EPADINKCTRLLib.FontSize.fMedium, 1003)
+					Pad1.Light = EPADINKCTRLLib.State.S_ON
+					Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_PREV_NEXT, "to be given to another person. I understand that my blood will be tested for the AIDS virus and other diseases. If these tests or the information recorded on", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1003)
 				End If
 				
 			Else
@@ -187,35 +187,35 @@ Friend Class frmSample
 
 				If eventArgs.screenID = 1003 Then
 					If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnPrev Then
-						Pad1.Light = EPADINKCTRLLib.State.On
-						Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnPrev, "questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma", EPADINKCTRLLib.FontSize.fMedium, 1002)
+						Pad1.Light = EPADINKCTRLLib.State.S_ON
+						Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_PREV_NEXT, "questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1002)
 					ElseIf eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnNext Then 
-						Pad1.Light = EPADINKCTRLLib.State.On
-						Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnPrev, "this form indicate that I should no longer donate blood or plasma because of a risk of transmitting AIDS or other diseases, my blood will not be used. I will be", EPADINKCTRLLib.FontSize.fMedium, 1004)
+						Pad1.Light = EPADINKCTRLLib.State.S_ON
+						Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_PREV_NEXT, "this form indicate that I should no longer donate blood or plasma because of a risk of transmitting AIDS or other diseases, my blood will not be used. I will be", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1004)
 					End If
 				Else
 					
 					'Created screen with ID # 1004
 					If eventArgs.screenID = 1004 Then
 						If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnPrev Then
-							Pad1.Light = EPADINKCTRLLib.State.On
-							Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnPrev, "to be given to another person. I understand that my blood will be tested for the AIDS virus and other diseases. If these tests or the information recorded on", EPADINKCTRLLib.FontSize.fMedium, 1003)
+							Pad1.Light = EPADINKCTRLLib.State.S_ON
+							Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_PREV_NEXT, "to be given to another person. I understand that my blood will be tested for the AIDS virus and other diseases. If these tests or the information recorded on", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1003)
 						ElseIf eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnNext Then 
-							Pad1.Light = EPADINKCTRLLib.State.On
-							Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnPrev, "notified, and my name will be entered on a list of deferred donors. I fully understand the information provided to me and have answered all the questions on this", EPADINKCTRLLib.FontSize.fMedium, 1005)
+							Pad1.Light = EPADINKCTRLLib.State.S_ON
+							Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_PREV_NEXT, "notified, and my name will be entered on a list of deferred donors. I fully understand the information provided to me and have answered all the questions on this", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1005)
 						End If
 					Else
 						
 						'Created screen with ID # 1005
 						If eventArgs.screenID = 1005 Then
 							If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnPrev Then
-								Pad1.Light = EPADINKCTRLLib.State.On
-								Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnPrev, "this form indicate that I should no longer donate blood or plasma because of a risk of transmitting AIDS or other diseases, my blood will not be used. I will be", EPADINKCTRLLib.FontSize.fMedium, 1004)
+								Pad1.Light = EPADINKCTRLLib.State.S_ON
+								Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_PREV_NEXT, "this form indicate that I should no longer donate blood or plasma because of a risk of transmitting AIDS or other diseases, my blood will not be used. I will be", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1004)
 							ElseIf eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnNext Then 
-								Pad1.Light = EPADINKCTRLLib.State.On
+								Pad1.Light = EPADINKCTRLLib.State.S_ON
 								' Only the last Large screen offers Done and OK, so capture can
 								' start only after every page has been shown.
-								Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.scrNew, EPADINKCTRLLib.ButtonType.btnDoneOK, "form truthfully to the best of my knowledge. I donate my blood and blood products for use as needed.", EPADINKCTRLLib.FontSize.fMedium, 1006)
+								Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.btnDoneOK, "form truthfully to the best of my knowledge. I donate my blood and blood products for use as needed.", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1006)
 							End If
 						Else
 							
@@ -228,7 +228,7 @@ Friend Class frmSample
 								If eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnDone Then
 									
 									'Close the Connection
-									Pad1.Light = EPADINKCTRLLib.State.Off
+									Pad1.Light = EPADINKCTRLLib.State.S_OFF
 									Pad1.CloseConnection()
 									
 									'Dynamic Capture: 3. Start the signature process
@@ -237,7 +237,7 @@ Friend Class frmSample
 									cmdStart.Enabled = True
 									
 								ElseIf eventArgs.eventID = EPADINKCTRLLib.Events.eventBtnOK Then 
-									Pad1.Light = EPADINKCTRLLib.State.Off
+									Pad1.Light = EPADINKCTRLLib.State.S_OFF
 									Pad1.CloseConnection()
 									
 									cmdStart.Enabled = True
