@@ -49,12 +49,10 @@ namespace EPADINKCTRLLib
         private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
             // FindConnectionPoint is asked for the interface whose id these bytes form. The found
             // point is shared by both events.
             Guid eventsInterfaceId = new Guid(new byte[] {7, 236, 227, 244, 114, 135, 148, 70, 181, 104, 83, 233, 5, 162, 215, 212});
-            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out connectionPoint);
-            m_ConnectionPoint = connectionPoint;
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         public event _IPadEvents_OnHandleDataEventHandler OnHandleData
@@ -244,7 +242,7 @@ namespace EPADINKCTRLLib
     /// </summary>
     [ComImport()]
     [Guid("374CF3AA-84A9-46A4-909D-1E45BE34AEAD")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     public interface IPad
     {
         [DispId(1)]
@@ -309,7 +307,7 @@ namespace EPADINKCTRLLib
     /// </summary>
     [ComImport(), Guid("153F3497-03A4-4DAB-B2BB-FAB40DB66FFC")]
     [ClassInterface(ClassInterfaceType.None)]
-    [TypeLibType(2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComSourceInterfaces("EPADINKCTRLLib._IPadEvents\0\0")]
     public class PadClass : IPad, Pad, _IPadEvents_Event
     {
@@ -406,8 +404,8 @@ namespace EPADINKCTRLLib
     /// </summary>
     [ComImport()]
     [Guid("F4E3EC07-8772-4694-B568-53E905A2D7D4")]
-    [InterfaceType(2)]
-    [TypeLibType(4096)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _IPadEvents
     {
         [DispId(1)]
