@@ -931,7 +931,7 @@ namespace ePadInk_HotelApp_CSharp
                         }
                                     
                         //Start capturing Signature
-                        esCapture1.StartSign(eSign3.ButtonStyle.BTN_PRINT_DIALOG|eSign3.ButtonStyle.BTN_CLEAR_SIGNATURE,1);
+                        esCapture1.StartSign(eSign3.ButtonStyle.BT_OK_CLEAR,1);
                                     
                         // The pad flow is finished here, so Restart becomes available again.
                         btnReset.Enabled = true;

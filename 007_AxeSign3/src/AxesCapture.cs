@@ -679,7 +679,7 @@ namespace AxeSign3
 			}
 			// The parameterless form always uses the OK/Cancel button style with signDlgReq set to
 			// 1.
-			eSign3.ButtonPressed brtnVal = ocx.StartSign(eSign3.ButtonStyle.ButtonStyle_OK_CANCEL, 1);
+			eSign3.ButtonPressed brtnVal = ocx.StartSign(eSign3.ButtonStyle.BT_OK_CANCEL, 1);
 			return brtnVal;
 		}
 		

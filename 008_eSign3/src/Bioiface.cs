@@ -13,13 +13,6 @@ namespace eSign3
 		BT_OK_CANCEL = 2,
 		BT_OK_CANCEL_CLEAR = 3,
 		BT_NONE = 4,
-		ButtonStyle_OK_CANCEL = BT_OK_CANCEL,
-		BTN_PRINT_DIALOG = BT_OK,
-		BTN_CLEAR_SIGNATURE = BT_OK_CLEAR,
-		bOK = BT_OK,
-		bClear = BT_OK_CLEAR,
-		bCancel = BT_OK_CANCEL,
-		AllButtons = BT_OK_CANCEL_CLEAR,
 	}
 
 	public enum BUTTON_TYPE_EX
@@ -38,7 +31,6 @@ namespace eSign3
 		BMP = 0,
 		JPEG = 1,
 		GIF = 2,
-		FILE_JPEG = JPEG,
 	}
 
 	[Guid("E83983E6-8D03-4897-909B-992630F2386F")]

@@ -288,7 +288,7 @@ Public Class frmSDKSample
         If VeldaTix1.IsSigned = 1 Then
             ' This is the process working directory, which need not be the program's folder.
             Dim Path As String = System.IO.Directory.GetCurrentDirectory()
-            VeldaTix1.SaveToFile(Path & "\" & "sample.jpg", 170, 110, eSign3.FILETYPE.FILE_JPEG)
+            VeldaTix1.SaveToFile(Path & "\" & "sample.jpg", 170, 110, eSign3.FILETYPE.JPEG)
             MsgBox("Saved the signature image as " & Path & "\" & "sample.jpg.", vbInformation, "VeldaTix")
         End If
 

@@ -146,7 +146,7 @@ Friend Class frmSample
 							Pad1.CloseConnection()
 							
 							'Dynamic Capture: 3. Start the signature process
-							esCapture1.StartSign(eSign3.ButtonStyle.bOK Or eSign3.ButtonStyle.bClear Or eSign3.ButtonStyle.bCancel, 0)
+							esCapture1.StartSign(eSign3.ButtonStyle.BT_OK_CANCEL_CLEAR, 0)
 							
 							' Start was disabled when the session began and is re-enabled only
 							' when it ends.
@@ -232,7 +232,7 @@ Friend Class frmSample
 									Pad1.CloseConnection()
 									
 									'Dynamic Capture: 3. Start the signature process
-									esCapture1.StartSign(eSign3.ButtonStyle.bOK Or eSign3.ButtonStyle.bClear Or eSign3.ButtonStyle.bCancel, 0)
+									esCapture1.StartSign(eSign3.ButtonStyle.BT_OK_CANCEL_CLEAR, 0)
 									
 									cmdStart.Enabled = True
 									

@@ -362,7 +362,7 @@ Friend Class frmSample
         strParam = Mid(cmbProviders.Text, 1, InStr(cmbProviders.Text, " "))
         esCapture1.setePadDevice(strParam)
         esCapture1.SetSignerDetails(Trim(txtSignerName.Text), Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-        esCapture1.StartSign(eSign3.ButtonStyle.AllButtons, 0)
+        esCapture1.StartSign(eSign3.ButtonStyle.BT_OK_CANCEL_CLEAR, 0)
     End Sub
     Private Sub frmSample_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         ' Load sets this flag when the database cannot be opened. The process then ends at the
