@@ -758,7 +758,7 @@ namespace AxeSign3
 		}
 		
 		///This function writes the signature to an image file with the given file name, using an image quality of 80 and no GIF transparency.
-		public virtual void SaveToFile(string fileName, int nWidth, int nHeight, eSign3.FILETYPE fILETYPE)
+		public virtual void SaveToFile(string fileName, int nWidth, int nHeight, eSign3.FILETYPE fileType)
 		{
 			if ((ocx == null))
 			{
@@ -766,18 +766,18 @@ namespace AxeSign3
 			}
 			// Fixed values: image quality 80 and GIF transparency 0. Use the six-argument overload
 			// to choose other values.
-			ocx.SaveToFile(fileName, nWidth, nHeight, fILETYPE, 80, 0);
+			ocx.SaveToFile(fileName, nWidth, nHeight, fileType, 80, 0);
 		}
 		
 		///This is an extended version of the method. It also takes the image quality and the GIF transparency.
-		public virtual void SaveToFile(string fileName, int nWidth, int nHeight, eSign3.FILETYPE fILETYPE, int imageQuality, 
+		public virtual void SaveToFile(string fileName, int nWidth, int nHeight, eSign3.FILETYPE fileType, int imageQuality, 
 				int gifTransparency)
 		{
 			if ((ocx == null))
 			{
 				throw new AxHost.InvalidActiveXStateException("SaveToFile", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			ocx.SaveToFile(fileName, nWidth, nHeight, fILETYPE, imageQuality, 
+			ocx.SaveToFile(fileName, nWidth, nHeight, fileType, imageQuality, 
 					gifTransparency);
 		}
 		
@@ -794,14 +794,14 @@ namespace AxeSign3
 		}
 		
 		/// This function is used to obtain the signed image as a string, without GIF transparency.
-		public virtual string GetImageData(int nWidth, int nHeight, eSign3.FILETYPE fILETYPE, int imageQuality)
+		public virtual string GetImageData(int nWidth, int nHeight, eSign3.FILETYPE fileType, int imageQuality)
 		{
 			if ((ocx == null))
 			{
 				throw new AxHost.InvalidActiveXStateException("GetImageData", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// GIF transparency is fixed at 0 in this overload.
-			string retVal = ocx.GetImageData(nWidth, nHeight, fILETYPE, imageQuality, 
+			string retVal = ocx.GetImageData(nWidth, nHeight, fileType, imageQuality, 
 					0);
 			return retVal;
 		}
@@ -809,27 +809,27 @@ namespace AxeSign3
 		/// <summary>
 		///Public methods for ActiveX control. The user can call this from their application.
 		/// </summary>
-		public virtual string GetImageData(int nWidth, int nHeight, eSign3.FILETYPE fILETYPE, int imageQuality, 
+		public virtual string GetImageData(int nWidth, int nHeight, eSign3.FILETYPE fileType, int imageQuality, 
 				int gifTransparency)
 		{
 			if ((ocx == null))
 			{
 				throw new AxHost.InvalidActiveXStateException("GetImageData", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string retVal = ocx.GetImageData(nWidth, nHeight, fILETYPE, imageQuality, 
+			string retVal = ocx.GetImageData(nWidth, nHeight, fileType, imageQuality, 
 					gifTransparency);
 			return retVal;
 		}
 		
 		/// This function is used to obtain the signed image as an array, without GIF transparency.
-		public virtual System.Array GetImageBytes(int nWidth, int nHeight, eSign3.FILETYPE fILETYPE, int imageQuality)
+		public virtual System.Array GetImageBytes(int nWidth, int nHeight, eSign3.FILETYPE fileType, int imageQuality)
 		{
 			if ((ocx == null))
 			{
 				throw new AxHost.InvalidActiveXStateException("GetImageBytes", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// GIF transparency is fixed at 0 in this overload.
-			System.Array retVal = ocx.GetImageBytes(nWidth, nHeight, fILETYPE, imageQuality, 
+			System.Array retVal = ocx.GetImageBytes(nWidth, nHeight, fileType, imageQuality, 
 					0);
 			return retVal;
 		}
@@ -837,14 +837,14 @@ namespace AxeSign3
 		/// <summary>
 		///Public methods for ActiveX control. The user can call this from their application.
 		/// </summary>
-		public virtual System.Array GetImageBytes(int nWidth, int nHeight, eSign3.FILETYPE fILETYPE, int imageQuality, 
+		public virtual System.Array GetImageBytes(int nWidth, int nHeight, eSign3.FILETYPE fileType, int imageQuality, 
 				int gifTransparency)
 		{
 			if ((ocx == null))
 			{
 				throw new AxHost.InvalidActiveXStateException("GetImageBytes", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			System.Array retVal = ocx.GetImageBytes(nWidth, nHeight, fILETYPE, imageQuality, 
+			System.Array retVal = ocx.GetImageBytes(nWidth, nHeight, fileType, imageQuality, 
 					gifTransparency);
 			return retVal;
 		}

@@ -51,10 +51,10 @@ namespace eSign3
 		void SetSignerDetails(string name, string orgUnit, string orgName, string city, string state, string country, string eMail, string signLocation, string bReserved);
 		void GetSignerDetails(ref string name, ref string orgUnit, ref string orgName, ref string city, ref string state, ref string country, ref string eMail, ref string signLocation, ref string bReserved);
 		void ClearSign();
-		void SaveToFile(string fileName, int nWidth, int nHeight, FILETYPE fILETYPE, int imageQuality, int gifTransparency);
+		void SaveToFile(string fileName, int nWidth, int nHeight, FILETYPE fileType, int imageQuality, int gifTransparency);
 		short VerifyContents();
-		string GetImageData(int nWidth, int nHeight, FILETYPE fILETYPE, int imageQuality, int gifTransparency);
-		Array GetImageBytes(int nWidth, int nHeight, FILETYPE fILETYPE, int imageQuality, int gifTransparency);
+		string GetImageData(int nWidth, int nHeight, FILETYPE fileType, int imageQuality, int gifTransparency);
+		Array GetImageBytes(int nWidth, int nHeight, FILETYPE fileType, int imageQuality, int gifTransparency);
 		void GetSignAppearances(out int date, out int location, out int logo, out int name, out int bReserved, out int labels);
 		void SetSignAppearanceOptions(uint penColor, short showName, short showDate, short showLogo, short sReserved, short showLocation, short showLabels);
 		void SetBkImage(string fileName, int leftX, int topY, int rightX, int bottomY);

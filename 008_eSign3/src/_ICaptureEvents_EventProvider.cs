@@ -24,10 +24,8 @@ namespace eSign3
 		/// </summary>
 		private void Init()
 		{
-			IConnectionPoint pCP = null;
-			Guid tmp = new Guid(new byte[] { 19, 70, 186, 50, 188, 156, 221, 74, 141, 89, 57, 173, 149, 248, 235, 173 });
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-			m_ConnectionPoint = (IConnectionPoint) pCP;
+			Guid eventsInterfaceId = new Guid(new byte[] { 19, 70, 186, 50, 188, 156, 221, 74, 141, 89, 57, 173, 149, 248, 235, 173 });
+			m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out m_ConnectionPoint);
 			// A fresh list is made together with the connection point, so the two are always
 			// created and dropped as a pair.
 			m_aEventSinkHelpers = new ArrayList();

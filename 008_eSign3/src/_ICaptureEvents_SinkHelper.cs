@@ -47,10 +47,10 @@ namespace eSign3
 				m_MouseUpDelegate();
 		}
 
-		public void SignCompleteStatus(int a)
+		public void SignCompleteStatus(int bSignStatus)
 		{
 			if (m_SignCompleteStatusDelegate != null)
-				m_SignCompleteStatusDelegate(a);
+				m_SignCompleteStatusDelegate(bSignStatus);
 		}
 
 		public void OnFirstTouch()

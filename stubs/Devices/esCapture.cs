@@ -317,22 +317,22 @@ namespace Devices
             }
         }
 
-        public void SaveToFile(string fileName, int nWidth, int nHeight, FILETYPE fILETYPE, int imageQuality, int gifTransparency)
+        public void SaveToFile(string fileName, int nWidth, int nHeight, FILETYPE fileType, int imageQuality, int gifTransparency)
         {
             using (var file = File.Create(fileName))
-                Save(file, nWidth, nHeight, fILETYPE, imageQuality);
+                Save(file, nWidth, nHeight, fileType, imageQuality);
         }
 
-        public Array GetImageBytes(int nWidth, int nHeight, FILETYPE fILETYPE, int imageQuality, int gifTransparency)
+        public Array GetImageBytes(int nWidth, int nHeight, FILETYPE fileType, int imageQuality, int gifTransparency)
         {
             var bytes = new MemoryStream();
-            Save(bytes, nWidth, nHeight, fILETYPE, imageQuality);
+            Save(bytes, nWidth, nHeight, fileType, imageQuality);
             return bytes.ToArray();
         }
 
-        public string GetImageData(int nWidth, int nHeight, FILETYPE fILETYPE, int imageQuality, int gifTransparency)
+        public string GetImageData(int nWidth, int nHeight, FILETYPE fileType, int imageQuality, int gifTransparency)
         {
-            return Convert.ToBase64String((byte[])GetImageBytes(nWidth, nHeight, fILETYPE, imageQuality, gifTransparency));
+            return Convert.ToBase64String((byte[])GetImageBytes(nWidth, nHeight, fileType, imageQuality, gifTransparency));
         }
 
         public int GenerateImageFromBase64(string imageStr, string filePath)
