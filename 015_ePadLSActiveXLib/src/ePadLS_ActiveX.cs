@@ -226,7 +226,5 @@ public enum lsWidgetType
   lswidgCheckBox = 2,
   lswidgRadioButton = 3,
   lswidgTextBox = 4,
-  lsWidgetTypeButton = lswidgButton,
-  lsWidgetTypeRadio = lswidgRadioButton,
   lsWidgetTypeHTML = 5
 }

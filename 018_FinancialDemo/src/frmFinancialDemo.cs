@@ -964,7 +964,7 @@ namespace FinancialDemo
             FirstButWidget.Height = FirstButHeight;
             FirstButWidget.Width = FirstButWidth;
             FirstButWidget.Text = FirstButText;
-            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             SecondButWidget.BGColor.RGB = SecondButBackColor.RGB;
             SecondButWidget.FontSize = SecondButFontSize;
@@ -974,7 +974,7 @@ namespace FinancialDemo
             SecondButWidget.Height = SecondButHeight;
             SecondButWidget.Width = SecondButWidth;
             SecondButWidget.Text = SecondButText;
-            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             // The add order sets the IDs WidgetPress compares: the text widget, then the first and
             // second buttons.
@@ -1110,7 +1110,7 @@ namespace FinancialDemo
             FirstButWidget.Height = this.FirstButHeight;
             FirstButWidget.Width = this.FirstButWidth;
             FirstButWidget.Text = this.FirstButText;
-            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             SecondButWidget.BGColor.RGB = SecondButBackColor.RGB;
             SecondButWidget.FontSize = this.SecondButFontSize;
@@ -1120,7 +1120,7 @@ namespace FinancialDemo
             SecondButWidget.Height = this.SecondButHeight;
             SecondButWidget.Width = this.SecondButWidth;
             SecondButWidget.Text = this.SecondButText;
-            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             ThirdButWidget.BGColor.RGB = ThirdButBackColor.RGB;
             ThirdButWidget.FontSize = this.ThirdButFontSize;
@@ -1130,7 +1130,7 @@ namespace FinancialDemo
             ThirdButWidget.Height = this.ThirdButHeight;
             ThirdButWidget.Width = this.ThirdButWidth;
             ThirdButWidget.Text = this.ThirdButText;
-            ThirdButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            ThirdButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             // The add order gives the Accept, Contact later and No thanks IDs, from children 1 to
             // 3.
@@ -1302,7 +1302,7 @@ namespace FinancialDemo
             FirstRadioWidget.Height = FirstRadioHeight;
             FirstRadioWidget.Width = FirstRadioWidth;
             FirstRadioWidget.Text = FirstRadioText;
-            FirstRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeRadio;
+            FirstRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgRadioButton;
 
             SecondRadioWidget.BGColor.RGB = SecondRadioBackColor.RGB;
             SecondRadioWidget.FontColor.RGB = SecondRadioFontColor.RGB;
@@ -1312,7 +1312,7 @@ namespace FinancialDemo
             SecondRadioWidget.Height = SecondRadioHeight;
             SecondRadioWidget.Width = SecondRadioWidth;
             SecondRadioWidget.Text = SecondRadioText;
-            SecondRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeRadio;
+            SecondRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgRadioButton;
 
             ThirdRadioWidget.BGColor.RGB = ThirdRadioBackColor.RGB;
             ThirdRadioWidget.FontColor.RGB = ThirdRadioFontColor.RGB;
@@ -1322,7 +1322,7 @@ namespace FinancialDemo
             ThirdRadioWidget.Height = ThirdRadioHeight;
             ThirdRadioWidget.Width = ThirdRadioWidth;
             ThirdRadioWidget.Text = ThirdRadioText;
-            ThirdRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeRadio;
+            ThirdRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgRadioButton;
 
             FirstButWidget.BGColor.RGB = FirstButBackColor.RGB;
             FirstButWidget.FontSize = FirstButFontSize;
@@ -1332,7 +1332,7 @@ namespace FinancialDemo
             FirstButWidget.Height = FirstButHeight;
             FirstButWidget.Width = FirstButWidth;
             FirstButWidget.Text = FirstButText;
-            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             SecondButWidget.BGColor.RGB = SecondButBackColor.RGB;
             SecondButWidget.FontSize = SecondButFontSize;
@@ -1342,7 +1342,7 @@ namespace FinancialDemo
             SecondButWidget.Height = SecondButHeight;
             SecondButWidget.Width = SecondButWidth;
             SecondButWidget.Text = SecondButText;
-            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             bTextWidgetID = ePadLS1.WidgetContainer.Widgets.Add(TextWidget);
             bOne2OneContactMeAppRadioID = ePadLS1.WidgetContainer.Widgets.Add(FirstRadioWidget);
@@ -1467,7 +1467,7 @@ namespace FinancialDemo
             FirstButWidget.Height = FirstButHeight;
             FirstButWidget.Width = FirstButWidth;
             FirstButWidget.Text = FirstButText;
-            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             SecondButWidget.BGColor.RGB = SecondButBackColor.RGB;
             SecondButWidget.FontSize = SecondButFontSize;
@@ -1477,7 +1477,7 @@ namespace FinancialDemo
             SecondButWidget.Height = SecondButHeight;
             SecondButWidget.Width = SecondButWidth;
             SecondButWidget.Text = SecondButText;
-            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             bTextWidgetID = ePadLS1.WidgetContainer.Widgets.Add(TextWidget);
             bOne2OneThanksFirstButID = ePadLS1.WidgetContainer.Widgets.Add(FirstButWidget);
@@ -1625,7 +1625,7 @@ namespace FinancialDemo
             FirstButWidget.Height = FirstButHeight;
             FirstButWidget.Width = FirstButWidth;
             FirstButWidget.Text = FirstButText;
-            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             SecondButWidget.BGColor.RGB = SecondButBackColor.RGB;
             SecondButWidget.FontSize = SecondButFontSize;
@@ -1635,7 +1635,7 @@ namespace FinancialDemo
             SecondButWidget.Height = SecondButHeight;
             SecondButWidget.Width = SecondButWidth;
             SecondButWidget.Text = SecondButText;
-            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             bTextWidgetID = ePadLS1.WidgetContainer.Widgets.Add(TextWidget);
             bSurveyFirstScreenFirstButID = ePadLS1.WidgetContainer.Widgets.Add(FirstButWidget);
@@ -1810,7 +1810,7 @@ namespace FinancialDemo
             FirstRadioWidget.Height = FirstRadioHeight;
             FirstRadioWidget.Width = FirstRadioWidth;
             FirstRadioWidget.Text = FirstRadioText;
-            FirstRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeRadio;
+            FirstRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgRadioButton;
 
             SecondRadioWidget.BGColor.RGB = SecondRadioBackColor.RGB;
             SecondRadioWidget.FontColor.RGB = SecondRadioFontColor.RGB;
@@ -1820,7 +1820,7 @@ namespace FinancialDemo
             SecondRadioWidget.Height = SecondRadioHeight;
             SecondRadioWidget.Width = SecondRadioWidth;
             SecondRadioWidget.Text = SecondRadioText;
-            SecondRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeRadio;
+            SecondRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgRadioButton;
 
             ThirdRadioWidget.BGColor.RGB = ThirdRadioBackColor.RGB;
             ThirdRadioWidget.FontColor.RGB = ThirdRadioFontColor.RGB;
@@ -1830,7 +1830,7 @@ namespace FinancialDemo
             ThirdRadioWidget.Height = ThirdRadioHeight;
             ThirdRadioWidget.Width = ThirdRadioWidth;
             ThirdRadioWidget.Text = ThirdRadioText;
-            ThirdRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeRadio;
+            ThirdRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgRadioButton;
 
             FourthRadioWidget.BGColor.RGB = FourthRadioBackColor.RGB;
             FourthRadioWidget.FontColor.RGB = FourthRadioFontColor.RGB;
@@ -1840,7 +1840,7 @@ namespace FinancialDemo
             FourthRadioWidget.Height = FourthRadioHeight;
             FourthRadioWidget.Width = FourthRadioWidth;
             FourthRadioWidget.Text = FourthRadioText;
-            FourthRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeRadio;
+            FourthRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgRadioButton;
 
             FifthRadioWidget.BGColor.RGB = FifthRadioBackColor.RGB;
             FifthRadioWidget.FontColor.RGB = FifthRadioFontColor.RGB;
@@ -1850,7 +1850,7 @@ namespace FinancialDemo
             FifthRadioWidget.Height = FifthRadioHeight;
             FifthRadioWidget.Width = FifthRadioWidth;
             FifthRadioWidget.Text = FifthRadioText;
-            FifthRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeRadio;
+            FifthRadioWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgRadioButton;
 
             FirstButWidget.BGColor.RGB = FirstButBackColor.RGB;
             FirstButWidget.FontSize = FirstButFontSize;
@@ -1860,7 +1860,7 @@ namespace FinancialDemo
             FirstButWidget.Height = FirstButHeight;
             FirstButWidget.Width = FirstButWidth;
             FirstButWidget.Text = FirstButText;
-            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             SecondButWidget.BGColor.RGB = SecondButBackColor.RGB;
             SecondButWidget.FontSize = SecondButFontSize;
@@ -1870,7 +1870,7 @@ namespace FinancialDemo
             SecondButWidget.Height = SecondButHeight;
             SecondButWidget.Width = SecondButWidth;
             SecondButWidget.Text = SecondButText;
-            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             // The three branches add the same widgets in the same order. They differ only in which
             // Submit and Cancel fields receive the IDs, which answer field gets its default, and
@@ -2008,7 +2008,7 @@ namespace FinancialDemo
             FirstButWidget.Height = FirstButHeight;
             FirstButWidget.Width = FirstButWidth;
             FirstButWidget.Text = FirstButText;
-            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            FirstButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             SecondButWidget.BGColor.RGB = SecondButBackColor.RGB;
             SecondButWidget.FontSize = SecondButFontSize;
@@ -2018,7 +2018,7 @@ namespace FinancialDemo
             SecondButWidget.Height = SecondButHeight;
             SecondButWidget.Width = SecondButWidth;
             SecondButWidget.Text = SecondButText;
-            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lsWidgetTypeButton;
+            SecondButWidget.Type = ePadLSActiveXLib.lsWidgetType.lswidgButton;
 
             bTextWidgetID = ePadLS1.WidgetContainer.Widgets.Add(TextWidget);
             bSurveyThanksFirstButID = ePadLS1.WidgetContainer.Widgets.Add(FirstButWidget);
