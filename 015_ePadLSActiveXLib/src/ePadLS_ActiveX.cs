@@ -7,7 +7,6 @@ namespace ePadLSActiveXLib;
 [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class lsBitmapCollectionClass : IlsBitmapCollection, lsBitmapCollection
 {
-  // Methods
   [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(1)]
   public virtual extern byte Add([MarshalAs(UnmanagedType.Interface)] lsBitmap bitmap);
 
@@ -24,7 +23,6 @@ public class lsBitmapCollectionClass : IlsBitmapCollection, lsBitmapCollection
 [Guid("D26B39C7-24FA-4F7B-8950-F5B59C4E421E")]
 public enum lsColorName
 {
-  // Fields
   lscolRed = 255,
   /// <summary>
   /// Colours are packed as 0x00BBGGRR, with red in the low byte. For example, lscolOrange 42495 is
@@ -45,7 +43,6 @@ public enum lsColorName
 [Guid("F9125C6E-9D84-4938-892D-E334E9EFB09E")]
 public enum lsDataRate
 {
-  // Fields
   lsRate100 = 1,
   lsRate200 = 2,
   lsRate300 = 3,
@@ -55,7 +52,6 @@ public enum lsDataRate
 [Guid("AB93231F-2F01-45E3-8AAA-EC7C2AF0AA05")]
 public enum lsEncryptionType
 {
-  // Fields
   lsEncNone = 0,
   lsEncAES256 = 1
 }
@@ -63,7 +59,6 @@ public enum lsEncryptionType
 [Guid("AC6F853C-7F27-4736-9F43-D8ECE7908B01")]
 public enum lsFilterType
 {
-  // Fields
   lsFilter_none = 0,
   lsFilter_5_2 = 1,
   lsFilter_7_3 = 2,
@@ -77,7 +72,6 @@ public enum lsFilterType
 [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class lsInkRegionClass : IlsInkRegion, lsInkRegion
 {
-  // Methods
   [DispId(9), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
   public virtual extern void Clear();
 
@@ -94,7 +88,6 @@ public class lsInkRegionClass : IlsInkRegion, lsInkRegion
 [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class lsKeyboardClass : IlsKeyboard, lsKeyboard
 {
-  // Methods
   [DispId(8), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
   public virtual extern lsResult Show(bool Asynchronous);
 
@@ -106,7 +99,6 @@ public class lsKeyboardClass : IlsKeyboard, lsKeyboard
 [Guid("DADDA827-6E0C-465F-B7C4-539024E24C77")]
 public enum lsOpMode
 {
-  // Fields
   lsOpStartup = 1,
   lsOpReady = 2,
   lsOpInking = 3,
@@ -118,7 +110,6 @@ public enum lsOpMode
 [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class lsPinpadClass : IlsPinpad, lsPinpad
 {
-  // Methods
   [DispId(9), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
   public virtual extern lsResult Show(bool Asynchronous);
 
@@ -130,7 +121,6 @@ public class lsPinpadClass : IlsPinpad, lsPinpad
 [Guid("A642BCE8-8FE3-4DE1-9F16-36DC8C632CED")]
 public enum lsResetCode
 {
-  // Fields
   lsdefSysCal = 1,
   lsdefReportRate = 2,
   lsdefUseFactory = 4,
@@ -142,7 +132,6 @@ public enum lsResetCode
 [Guid("24C0ED75-DBAC-4758-B0E0-891C0DA1272A")]
 public enum lsResult
 {
-  // Fields
   lsresOK = 0,
   /// <summary>
   /// Values are standard COM HRESULTs, so they match codes seen elsewhere in COM. For example,
@@ -159,7 +148,6 @@ public enum lsResult
 [Guid("CD55A4BF-C163-4A06-BDD6-33C359180FDC")]
 public enum lsTmpFileType
 {
-  // Fields
   lsTmpFileBitmap = 2,
   /// <summary>
   /// With no initializer this takes the value 3, one more than lsTmpFileBitmap. Inserting a member
@@ -172,7 +160,6 @@ public enum lsTmpFileType
 [Guid("15078261-2FCA-4625-BBF3-2B99598C821B")]
 public enum lsTouchscreenType
 {
-  // Fields
   lsTS5Wire = 0,
   lsTS4Wire = 1,
   lsTSUnknown = 2
@@ -183,7 +170,6 @@ public enum lsTouchscreenType
 [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class lsUserFontsClass : IlsUserFonts, lsUserFonts
 {
-  // Methods
   [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(1)]
   public virtual extern void Add([MarshalAs(UnmanagedType.BStr)] string FontName, [MarshalAs(UnmanagedType.BStr)] string FontFilename);
 
@@ -196,7 +182,6 @@ public class lsUserFontsClass : IlsUserFonts, lsUserFonts
 [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class lsWidgetCollectionClass : IlsWidgetCollection, lsWidgetCollection
 {
-  // Methods
   [DispId(1), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
   public virtual extern byte Add([MarshalAs(UnmanagedType.Interface)] lsWidget widget);
 
@@ -208,7 +193,6 @@ public class lsWidgetCollectionClass : IlsWidgetCollection, lsWidgetCollection
 [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class lsWidgetContainerClass : IlsWidgetContainer, lsWidgetContainer
 {
-  // Methods
   [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(2)]
   public virtual extern void Create();
 
@@ -221,7 +205,6 @@ public class lsWidgetContainerClass : IlsWidgetContainer, lsWidgetContainer
 [Guid("78969F9F-84B9-4928-A553-EAB2A0948E75")]
 public enum lsWidgetType
 {
-  // Fields
   lswidgButton = 1,
   lswidgCheckBox = 2,
   lswidgRadioButton = 3,
