@@ -7,8 +7,8 @@ namespace eSign {
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("12F4A97E-21DD-11D4-AE59-0050BAD438CD")]
-    [System.Runtime.InteropServices.TypeLibType((short)34)]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfaces("eSign.__eSignControl\0\0")]
     public partial class eSignControlClass : _eSignControl, eSignControl, __eSignControl_Event, eSignControl___v5, eSignControl___v6, eSignControl___v7, IGrabber 
     {

@@ -9,7 +9,7 @@ namespace eSign {
     /// _eSignControl Interface
     /// </summary>
     [Guid("5F2E9A60-427D-4E9E-8A0D-8547A2C5B670")]
-    [TypeLibType(((short)4160))]
+    [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [ComImport()]
     public interface eSignControl___v10 : eSignControl___v9 {
         
@@ -276,7 +276,7 @@ namespace eSign {
     /// _eSignControl Interface
     /// </summary>
     [Guid("44712681-779B-11D5-AD8E-0050BAD43752")]
-    [TypeLibType(((short)4160))]
+    [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [ComImport()]
     public interface eSignControl___v5 {
         
@@ -409,7 +409,7 @@ namespace eSign {
     /// _eSignControl Interface
     /// </summary>
     [Guid("C1EC54BE-68A4-42C0-82A5-B4BB53A6FC19")]
-    [TypeLibType(((short)4160))]
+    [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [ComImport()]
     public interface eSignControl___v6 : eSignControl___v5 {
         
@@ -554,7 +554,7 @@ namespace eSign {
     /// _eSignControl Interface
     /// </summary>
     [Guid("6F1C2BFB-7428-4119-A50A-C62CA82D32C0")]
-    [TypeLibType(((short)4160))]
+    [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [ComImport()]
     public interface eSignControl___v7 : eSignControl___v6 {
         
@@ -708,12 +708,12 @@ namespace eSign
 
     /// <summary>
     /// The runtime supplies this interface from the registered COM object; it has no managed
-    /// implementation. TypeLibType 4160 is FDual (0x40) plus FDispatchable (0x1000), so the object
-    /// can be called through its vtable or through IDispatch using the DispIds below.
+    /// implementation. It is dual (FDual plus FDispatchable), so the object can be called through
+    /// its vtable or through IDispatch using the DispIds below.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("01979AB8-31B2-46A5-B212-79D47B900B54")]
-    [System.Runtime.InteropServices.TypeLibType((short)4160)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDual | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     public interface eSignControl___v8 : eSignControl___v7
     {
         /// <summary>
@@ -798,7 +798,7 @@ namespace eSign
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("0A67DB9A-28AA-4BB5-BA1B-FB407E13B1A0")]
-    [System.Runtime.InteropServices.TypeLibType((short)4160)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDual | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     public interface eSignControl___v9 : eSignControl___v8
     {
         /// <summary>

@@ -381,7 +381,7 @@ namespace eSign
         JPEG = 1,
     }
     [ComImport]
-    [TypeLibType((short)0x10c0), Guid("12F4A994-21DD-11D4-AE59-0050BAD438CD")]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual), Guid("12F4A994-21DD-11D4-AE59-0050BAD438CD")]
     public interface IDocInfo
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -396,7 +396,7 @@ namespace eSign
         byte Version { [MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
     [ComImport]
-    [TypeLibType((short)0x10d0), Guid("F7F8162B-91D7-42E9-A7D0-290FC7EEA16C")]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FHidden), Guid("F7F8162B-91D7-42E9-A7D0-290FC7EEA16C")]
     public interface IGrabber
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -449,7 +449,7 @@ namespace eSign
     /// method names carry no meaning to COM.
     /// </summary>
     [ComImport]
-    [Guid("B380C0DF-B34A-4221-A163-2CE49EF15030"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short)0x1090)]
+    [Guid("B380C0DF-B34A-4221-A163-2CE49EF15030"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FHidden)]
     public interface __eSignControl
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -482,7 +482,7 @@ namespace eSign
     public delegate void __eSignControl_SignCompleteEventHandler();
 
     [ComImport]
-    [TypeLibType((short)0x10d0), Guid("79BA7286-37E8-11D5-AE5B-0050BAD438CD")]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FHidden), Guid("79BA7286-37E8-11D5-AE5B-0050BAD438CD")]
     public interface _eSignCard
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
