@@ -503,8 +503,7 @@ namespace AxePadLSActiveXLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetNumDevices", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = this.ocx.GetNumDevices();
-            return retVal;
+            return this.ocx.GetNumDevices();
         }
 
         /// <summary>
@@ -517,8 +516,7 @@ namespace AxePadLSActiveXLib
             {
                 throw new AxHost.InvalidActiveXStateException("OpenDevice", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.OpenDevice(deviceNumber, showInk, exclusiveOpen);
-            return retVal;
+            return this.ocx.OpenDevice(deviceNumber, showInk, exclusiveOpen);
         }
 
         public virtual bool ResetDevice()
@@ -527,8 +525,7 @@ namespace AxePadLSActiveXLib
             {
                 throw new AxHost.InvalidActiveXStateException("ResetDevice", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.ResetDevice();
-            return retVal;
+            return this.ocx.ResetDevice();
         }
 
         /// <summary>
