@@ -26,8 +26,8 @@ namespace AxEPADINKCTRLLib
         /// Set only by CreateSink. DetachSink relies on it to stop event delivery.
         /// </summary>
         private AxHost.ConnectionPointCookie cookie;
-        private _IPadEvents_OnHandleDataEventHandler _IPadEvents_OnHandleDataEvent;
-        private _IPadEvents_OnPenMoveEventHandler _IPadEvents_OnPenMoveEvent;
+        private _IPadEvents_OnHandleDataEventHandler onHandleData;
+        private _IPadEvents_OnPenMoveEventHandler onPenMove;
 
 
         public AxPad() : base("153f3497-03a4-4dab-b2bb-fab40db66ffc")
@@ -138,12 +138,12 @@ namespace AxEPADINKCTRLLib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add 
             {
-                _IPadEvents_OnHandleDataEvent = (_IPadEvents_OnHandleDataEventHandler)Delegate.Combine(_IPadEvents_OnHandleDataEvent, value);
+                onHandleData = (_IPadEvents_OnHandleDataEventHandler)Delegate.Combine(onHandleData, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove 
             {
-                _IPadEvents_OnHandleDataEvent = (_IPadEvents_OnHandleDataEventHandler)Delegate.Remove(_IPadEvents_OnHandleDataEvent, value);
+                onHandleData = (_IPadEvents_OnHandleDataEventHandler)Delegate.Remove(onHandleData, value);
             }
         }
 
@@ -152,12 +152,12 @@ namespace AxEPADINKCTRLLib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add 
             {
-                _IPadEvents_OnPenMoveEvent = (_IPadEvents_OnPenMoveEventHandler)Delegate.Combine(_IPadEvents_OnPenMoveEvent, value);
+                onPenMove = (_IPadEvents_OnPenMoveEventHandler)Delegate.Combine(onPenMove, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove 
             {
-                _IPadEvents_OnPenMoveEvent = (_IPadEvents_OnPenMoveEventHandler)Delegate.Remove(_IPadEvents_OnPenMoveEvent, value);
+                onPenMove = (_IPadEvents_OnPenMoveEventHandler)Delegate.Remove(onPenMove, value);
             }
         }
 
@@ -169,8 +169,7 @@ namespace AxEPADINKCTRLLib
             }
             // The integer result is passed through unchanged. Its meaning comes from the control,
             // and it is not checked here.
-            int RetVal = ocx.OpenConnection();
-            return RetVal;
+            return ocx.OpenConnection();
         }
 
         public virtual void CloseConnection()
@@ -251,8 +250,7 @@ namespace AxEPADINKCTRLLib
                 throw new AxHost.InvalidActiveXStateException("CreateScreen", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             // The result of CreateScreen is returned unchanged, with no check here.
-            int RetVal = ocx.CreateScreen(stype, btype, disptext, fsize, screenID);
-            return RetVal;
+            return ocx.CreateScreen(stype, btype, disptext, fsize, screenID);
         }
 
         /// <summary>
@@ -310,17 +308,17 @@ namespace AxEPADINKCTRLLib
         /// </summary>
         internal void RaiseOnOnHandleData(object sender, _IPadEvents_OnHandleDataEvent e)
         {
-            if (_IPadEvents_OnHandleDataEvent != null)
+            if (onHandleData != null)
             {
-                _IPadEvents_OnHandleDataEvent(sender, e);
+                onHandleData(sender, e);
             }
         }
 
         internal void RaiseOnOnPenMove(object sender, _IPadEvents_OnPenMoveEvent e)
         {
-            if (_IPadEvents_OnPenMoveEvent != null)
+            if (onPenMove != null)
             {
-                _IPadEvents_OnPenMoveEvent(sender, e);
+                onPenMove(sender, e);
             }
         }
     }
