@@ -73,7 +73,7 @@ namespace AxeSign3
 				// properties are usable. Before that, the value kept in the base control is
 				// returned.
 				return (((ocx != null) && this.PropsValid()) ? 
-                            ((Color) (GetColorFromOleColor(this.ocx.BackColor))) : 
+                            GetColorFromOleColor(this.ocx.BackColor) : 
                             base.BackColor);
 			}
 			set 
@@ -85,7 +85,7 @@ namespace AxeSign3
 				{
 					// The control takes an OLE colour as a uint, so the Color is converted before
 					// it is passed across.
-					this.ocx.BackColor = ((uint) (GetOleColorFromColor(value)));
+					this.ocx.BackColor = GetOleColorFromColor(value);
 				}
 			}
 		}
@@ -104,7 +104,7 @@ namespace AxeSign3
 				// Same rule as BackColor: the control's colour is used only when it exists and its
 				// properties are valid.
 				return (((ocx != null) && this.PropsValid()) ? 
-                            ((Color) (GetColorFromOleColor(this.ocx.ForeColor))) : 
+                            GetColorFromOleColor(this.ocx.ForeColor) : 
                             base.ForeColor);
 			}
 			set 
@@ -114,7 +114,7 @@ namespace AxeSign3
 				if ((ocx != null))
 				{
 					// The Color is converted to the OLE colour value the control expects.
-					this.ocx.ForeColor = ((uint) (GetOleColorFromColor(value)));
+					this.ocx.ForeColor = GetOleColorFromColor(value);
 				}
 			}
 		}
@@ -535,7 +535,7 @@ namespace AxeSign3
 			}
 			// Defaults, by the parameter order of the other overload: pen colour 0, name, date and
 			// logo shown (1), location and labels hidden (0).
-			ocx.SetSignAppearanceOptionsEx(0, ((short)(1)), ((short)(1)), ((short)(1)), ((short)(0)), ((short)(0)));
+			ocx.SetSignAppearanceOptionsEx(0, 1, 1, 1, 0, 0);
 		}
 		
 		/// <summary>
@@ -562,8 +562,7 @@ namespace AxeSign3
 				throw new AxHost.InvalidActiveXStateException("StartSignEx", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// The string returned by the control is passed back unchanged.
-			string retVal = ocx.StartSignEx(bTypeEx, captions);
-			return retVal;
+			return ocx.StartSignEx(bTypeEx, captions);
 		}
 		
 		/// <summary>
@@ -576,8 +575,7 @@ namespace AxeSign3
 				throw new AxHost.InvalidActiveXStateException("SetAffirmationText", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// The control's int result is returned unchanged. No status check is made here.
-			int retVal = ocx.SetAffirmationText(affirmationText);
-			return retVal;
+			return ocx.SetAffirmationText(affirmationText);
 		}
 		
 		/// <summary>
@@ -590,8 +588,7 @@ namespace AxeSign3
 				throw new AxHost.InvalidActiveXStateException("SetUserInfo", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// The control's int result is returned unchanged.
-			int retVal = ocx.SetUserInfo(userInfo);
-			return retVal;
+			return ocx.SetUserInfo(userInfo);
 		}
 		
 		///Use this method to set the background image of the signing dialog box before calling one of the methods to capture a signature.
@@ -604,7 +601,7 @@ namespace AxeSign3
 			// The sixth element is the folder name, passed as an empty string. Element order must
 			// match the parameter order of the interface method, because Invoke maps the array
 			// positionally.
-			object[] orgImageArray = new object[] {
+			object[] arguments = new object[] {
    		        fileName,
      		    startX,
      		    startY,
@@ -614,14 +611,12 @@ namespace AxeSign3
 			// The interface type is used through reflection here, so the call is bound by name at
 			// run time. If the interface ever has more than one method named SetBkImageEx,
 			// GetMethod throws AmbiguousMatchException instead of returning a match.
-			Type orgImageParameterTypes = typeof(eSign3.IesCapture);
-			System.Reflection.MethodInfo orgImageMethodInfo = orgImageParameterTypes.GetMethod("SetBkImageEx");
+			System.Reflection.MethodInfo setBkImageEx = typeof(eSign3.IesCapture).GetMethod("SetBkImageEx");
 			// MethodInfo.Invoke wraps any exception thrown by the control in a
 			// TargetInvocationException. Callers of this overload therefore see a different
 			// exception type than callers of the six-argument overload. The boxed result is cast
 			// straight to int, so the interface method must return an int.
-			int retVal = ((int)(orgImageMethodInfo.Invoke(ocx, orgImageArray)));
-			return retVal;
+			return (int)setBkImageEx.Invoke(ocx, arguments);
 		}
 		
 		///Use this method to set the background image of the signing dialog box before calling one of the methods to capture a signature.
@@ -634,9 +629,8 @@ namespace AxeSign3
 			}
 			// The folder name is passed as given. The five-argument overload sends an empty string
 			// instead.
-			int retVal = ocx.SetBkImageEx(fileName, startX, startY, endX, 
+			return ocx.SetBkImageEx(fileName, startX, startY, endX, 
 					endY, folderName);
-			return retVal;
 		}
 
 		///This method sets the folder, the wild card and the excluded extensions of the files whose content is hashed.
@@ -666,8 +660,7 @@ namespace AxeSign3
 			{
 				throw new AxHost.InvalidActiveXStateException("GetSignData", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string retVal = ocx.GetSignData();
-			return retVal;
+			return ocx.GetSignData();
 		}
 		
 		///This function displays a signing dialog box with OK/Cancel buttons when called without parameters.
@@ -679,8 +672,7 @@ namespace AxeSign3
 			}
 			// The parameterless form always uses the OK/Cancel button style with signDlgReq set to
 			// 1.
-			eSign3.ButtonPressed brtnVal = ocx.StartSign(eSign3.ButtonStyle.BT_OK_CANCEL, 1);
-			return brtnVal;
+			return ocx.StartSign(eSign3.ButtonStyle.BT_OK_CANCEL, 1);
 		}
 		
 		///Displays a signing dialog box with the given button style, allowing a person to sign a document or form electronically.
@@ -691,8 +683,7 @@ namespace AxeSign3
 				throw new AxHost.InvalidActiveXStateException("StartSign", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// The button the signer pressed is returned as reported by the control.
-			eSign3.ButtonPressed retVal = ocx.StartSign(bs, signDlgReq);
-			return retVal;
+			return ocx.StartSign(bs, signDlgReq);
 		}
 		
 		/// <summary>
@@ -706,8 +697,7 @@ namespace AxeSign3
 			}
 			// The error code from the control is returned rather than thrown, so callers must
 			// inspect it.
-			eSign3.ERROR_TYPE retVal = ocx.OpenSign(bstrData);
-			return retVal;
+			return ocx.OpenSign(bstrData);
 		}
 		
 		/// <summary>
@@ -789,8 +779,7 @@ namespace AxeSign3
 				throw new AxHost.InvalidActiveXStateException("VerifyContents", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// The control's short result is returned unchanged. This wrapper gives it no meaning.
-			short retVal = ocx.VerifyContents();
-			return retVal;
+			return ocx.VerifyContents();
 		}
 		
 		/// This function is used to obtain the signed image as a string, without GIF transparency.
@@ -801,9 +790,8 @@ namespace AxeSign3
 				throw new AxHost.InvalidActiveXStateException("GetImageData", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// GIF transparency is fixed at 0 in this overload.
-			string retVal = ocx.GetImageData(nWidth, nHeight, fileType, imageQuality, 
+			return ocx.GetImageData(nWidth, nHeight, fileType, imageQuality, 
 					0);
-			return retVal;
 		}
 		
 		/// <summary>
@@ -816,9 +804,8 @@ namespace AxeSign3
 			{
 				throw new AxHost.InvalidActiveXStateException("GetImageData", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string retVal = ocx.GetImageData(nWidth, nHeight, fileType, imageQuality, 
+			return ocx.GetImageData(nWidth, nHeight, fileType, imageQuality, 
 					gifTransparency);
-			return retVal;
 		}
 		
 		/// This function is used to obtain the signed image as an array, without GIF transparency.
@@ -829,9 +816,8 @@ namespace AxeSign3
 				throw new AxHost.InvalidActiveXStateException("GetImageBytes", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// GIF transparency is fixed at 0 in this overload.
-			System.Array retVal = ocx.GetImageBytes(nWidth, nHeight, fileType, imageQuality, 
+			return ocx.GetImageBytes(nWidth, nHeight, fileType, imageQuality, 
 					0);
-			return retVal;
 		}
 		
 		/// <summary>
@@ -844,9 +830,8 @@ namespace AxeSign3
 			{
 				throw new AxHost.InvalidActiveXStateException("GetImageBytes", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			System.Array retVal = ocx.GetImageBytes(nWidth, nHeight, fileType, imageQuality, 
+			return ocx.GetImageBytes(nWidth, nHeight, fileType, imageQuality, 
 					gifTransparency);
-			return retVal;
 		}
 		
 		/// <summary>
@@ -875,8 +860,8 @@ namespace AxeSign3
 			}
 			// Defaults by parameter order: pen colour 0, name, date and logo shown (1), then the
 			// reserved value, location and labels all 0.
-			ocx.SetSignAppearanceOptions(0, ((short)(1)), ((short)(1)), ((short)(1)), ((short)(0)), 
-					((short)(0)), ((short)(0)));
+			ocx.SetSignAppearanceOptions(0, 1, 1, 1, 0, 
+					0, 0);
 		}
 		
 		/// <summary>
@@ -913,8 +898,7 @@ namespace AxeSign3
 				throw new AxHost.InvalidActiveXStateException("GenerateImageFromBase64", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// The control's int result is returned unchanged.
-			int retVal = ocx.GenerateImageFromBase64(imageStr, filePath);
-			return retVal;
+			return ocx.GenerateImageFromBase64(imageStr, filePath);
 		}
 		
 		/// This function is used to convert an array containing an image into a file on the disk.
@@ -951,8 +935,7 @@ namespace AxeSign3
 			}
 			// The array comes straight from the control. Its element type is whatever the control
 			// supplies.
-			System.Array retVal = ocx.GetDevices();
-			return retVal;
+			return ocx.GetDevices();
 		}
 
 		///This method is used to close the pad device.
