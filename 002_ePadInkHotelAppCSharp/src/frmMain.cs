@@ -518,7 +518,7 @@ namespace ePadInk_HotelApp_CSharp
             }               
             catch (Exception ex)
             {
-                MessageBox.Show(ex.Message.ToString(), __MSGBOX_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                MessageBox.Show(ex.Message, __MSGBOX_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
 
         }
@@ -616,7 +616,7 @@ namespace ePadInk_HotelApp_CSharp
             }               
             catch (Exception ex)
             {
-                MessageBox.Show(ex.Message.ToString(), __MSGBOX_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                MessageBox.Show(ex.Message, __MSGBOX_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
 
         }
@@ -675,7 +675,7 @@ namespace ePadInk_HotelApp_CSharp
             }               
             catch (Exception ex)
             {
-                MessageBox.Show(ex.Message.ToString(), __MSGBOX_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                MessageBox.Show(ex.Message, __MSGBOX_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
         }
 
@@ -755,7 +755,7 @@ namespace ePadInk_HotelApp_CSharp
              }              
                 catch (Exception ex)
                 {
-                    MessageBox.Show(ex.Message.ToString(), __MSGBOX_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                    MessageBox.Show(ex.Message, __MSGBOX_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Error);
                 }
             }
 
@@ -767,8 +767,7 @@ namespace ePadInk_HotelApp_CSharp
             /// </summary>
             private void ClickedYes(int screenID)
             {
-                int iScrID = screenID;
-                switch (iScrID)
+                switch (screenID)
                 {
                     case Q1:
                         rdoQues1Yes.Checked = true;
@@ -798,8 +797,7 @@ namespace ePadInk_HotelApp_CSharp
             /// </summary>
             private void ClickedNo(int screenID)
             {
-                int iScrID = screenID;
-                switch (iScrID)
+                switch (screenID)
                 {
                     case Q1:
                         rdoQues1No.Checked = true;
@@ -830,8 +828,7 @@ namespace ePadInk_HotelApp_CSharp
             /// </summary>
             private void ClickedTraditional(int screenID)
             {
-                int iScrID = screenID;
-                if (iScrID == TC)
+                if (screenID == TC)
                 {
                     rdoQues1Trad.Checked = true;
 
@@ -845,8 +842,7 @@ namespace ePadInk_HotelApp_CSharp
 
             private void ClickedContinental(int screenID)
             {
-                int iScrID = screenID;
-                if (iScrID == TC)
+                if (screenID == TC)
                 {
                     rdoQues1Cont.Checked = true;
 
@@ -865,15 +861,14 @@ namespace ePadInk_HotelApp_CSharp
             /// </summary>
             private void ClickedNext(int screenID)
             {
-                int iScrID = screenID;
-                switch (iScrID)
+                switch (screenID)
                 {
                     case PAPER:
                         // The image is requested at the picture box size, for example 170 x 60, so
                         // it fits the box without scaling.
                         Pad1.GetImage(Application.StartupPath + @"\paper.bmp", pbPaper.Width, pbPaper.Height);  
                         bmpPaper = new Bitmap(Path.Combine(Application.StartupPath, "paper.bmp"));
-                        pbPaper.Image = (Bitmap)bmpPaper;
+                        pbPaper.Image = bmpPaper;
                         pbPaper.Update();
 
                         // Clears the current ink so it is not carried into the next screen's
@@ -887,7 +882,7 @@ namespace ePadInk_HotelApp_CSharp
                     case Q3:
                         Pad1.GetImage(Application.StartupPath + @"\Q3.bmp", pbNationality.Width, pbNationality.Height);  
                         bmpQ3 = new Bitmap(Path.Combine(Application.StartupPath, "Q3.bmp"));
-                        pbNationality.Image = (Bitmap)bmpQ3;
+                        pbNationality.Image = bmpQ3;
                         pbNationality.Update();
 
                         Pad1.Clear(0, 0);
@@ -899,7 +894,7 @@ namespace ePadInk_HotelApp_CSharp
                     case Q4:
                         Pad1.GetImage(Application.StartupPath + @"\Q4.bmp", pbCarReg.Width, pbCarReg.Height);  
                         bmpQ4 = new Bitmap(Path.Combine(Application.StartupPath, "Q4.bmp"));
-                        pbCarReg.Image = (Bitmap)bmpQ4;
+                        pbCarReg.Image = bmpQ4;
                         pbCarReg.Update();
 
                         Pad1.Clear(0, 0);
@@ -924,10 +919,9 @@ namespace ePadInk_HotelApp_CSharp
                         {
                             esCapture1.EnableAntiAliasing = false;
 
-                            decimal d = txtThickness.Value;
                             // txtThickness allows whole values from 1 to 9, so the conversion is
                             // exact, for example 2 gives SignThickness 2.
-                            esCapture1.SignThickness = decimal.ToInt32(d);
+                            esCapture1.SignThickness = decimal.ToInt32(txtThickness.Value);
                         }
                                     
                         //Start capturing Signature
