@@ -32,7 +32,7 @@ Friend Class frmSample
         IsConOpened = Pad1.OpenConnection
         esCapture1.SetSignAppearanceOptionsEx(0, optsname.CheckState, optdt.CheckState, optlogo.CheckState, 0, optlbl.CheckState)
         If IsConOpened Then ' Verifying Whether the Device is Connected or not. 
-          Pad1.Light = 1
+          Pad1.Light = EPADINKCTRLLib.State.S_ON
 
           Pad1.FontName = cmbfn1.SelectedIndex
           ' Indexes, not item text, reach the pad, so reordering a list's items changes what is
@@ -94,7 +94,7 @@ Friend Class frmSample
         End If
 
         If IsConOpened Then
-            Pad1.Light = 0
+            Pad1.Light = EPADINKCTRLLib.State.S_OFF
             Pad1.CloseConnection()
         End If
 
@@ -104,7 +104,7 @@ Friend Class frmSample
     Private Sub Pad1_OnHandleData(ByVal eventSender As System.Object, ByVal eventArgs As AxEPADINKCTRLLib._IPadEvents_OnHandleDataEvent) Handles Pad1.OnHandleData
         If eventArgs.screenID = 1001 Then
             If IsConOpened Then
-              Pad1.Light = 1
+              Pad1.Light = EPADINKCTRLLib.State.S_ON
 
               Pad1.FontName = cmbfn2.SelectedIndex
               Pad1.TextAlignment = cmbta2.SelectedIndex
