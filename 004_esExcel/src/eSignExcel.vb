@@ -45,7 +45,7 @@ Public Class eSignExcel
 
         On Error GoTo l0
 
-        Dim CmdSive As Excel.OLEObject
+        Dim SignControl As Excel.OLEObject
         Dim SheetIndex As Short
         Dim blnErrorChk As Boolean
         Dim frmSections1 As frmSections
@@ -78,11 +78,11 @@ Public Class eSignExcel
         Dim Appid As String
         Appid = "02820D9EB9FE11D3B3BC0080ADB885A2"
         'Add the Control on the sheet
-        CmdSive = instexcel.ActiveWorkbook.ActiveSheet.OLEObjects.Add(ClassType:="eSign.eSignControl")
+        SignControl = instexcel.ActiveWorkbook.ActiveSheet.OLEObjects.Add(ClassType:="eSign.eSignControl")
 
-        CmdSive.Object.AppID = Appid
-        CmdSive.Object.TagData = StrSheets
-        CmdSive.Select()
+        SignControl.Object.AppID = Appid
+        SignControl.Object.TagData = StrSheets
+        SignControl.Select()
 
 
         If instexcel.ActiveWorkbook.Sheets.Count > 1 Then
@@ -131,16 +131,16 @@ l0:
     End Sub
 
 
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Class_Initialize()
         IsFirstHash = True
         lngLangIndex = 500
     End Sub
     Sub New()
         MyBase.New()
-        Class_Initialize_Renamed()
+        Class_Initialize()
     End Sub
 
-    Private Sub Class_Terminate_Renamed()
+    Private Sub Class_Terminate()
         instexcel = Nothing
     End Sub
 
@@ -156,7 +156,7 @@ l0:
         Dim DocHash As String
         Dim TheDocName As String
         Dim i As Short
-        Dim PrevhasherNew As eSignExcel
+        Dim PrevHasher As eSignExcel
         Dim StrPrompt As String
 
         If Found > 1 Then
@@ -174,7 +174,7 @@ l0:
 
         On Error GoTo l0
         If StrXlName = "" Then StrXlName = SignObj.GetParent.FullName
-        PrevhasherNew = HasherCollection(StrXlName)
+        PrevHasher = HasherCollection(StrXlName)
 
 l0:
         If Err.Number = 5 Then 'The element is not present in the collection!!, we're adding for the first time
@@ -199,12 +199,12 @@ l0:
                 DocHash = DocHash & Hex(First_Hash(i))
             Next
         Else
-            SignObj.GrabBytes(PrevhasherNew.TheWholeHash)
-            Dim StrTest As Byte()
-            StrTest = VB6.CopyArray(PrevhasherNew.TheWholeHash)
+            SignObj.GrabBytes(PrevHasher.TheWholeHash)
+            Dim PrevHash As Byte()
+            PrevHash = VB6.CopyArray(PrevHasher.TheWholeHash)
 
             For i = 0 To 15
-                DocHash = DocHash & Hex(StrTest(i))
+                DocHash = DocHash & Hex(PrevHash(i))
             Next
 
             HasherCollection.Remove(SignObj.GetParent.FullName)
@@ -229,14 +229,14 @@ l0:
 
     'The actual hashing takes place here for data
     Private Sub DoUpdate(ByRef MyValue As Object)
-        Dim WizTest As String
-        Dim ByTest() As Byte
+        Dim StrValue As String
+        Dim ValueBytes() As Byte
 
-        WizTest = MyValue
+        StrValue = MyValue
 
-        If WizTest <> vbNullString Then
-            ByTest = System.Text.Encoding.Unicode.GetBytes(WizTest)
-            MD5_Update(HCon, ByTest, UBound(ByTest) + 1)
+        If StrValue <> vbNullString Then
+            ValueBytes = System.Text.Encoding.Unicode.GetBytes(StrValue)
+            MD5_Update(HCon, ValueBytes, UBound(ValueBytes) + 1)
         End If
     End Sub
 
@@ -245,8 +245,8 @@ l0:
         Dim cht As Excel.Chart
         Dim ChtObj As Object
         Dim wks As Excel.Worksheet
-        Dim Orgi As Object
-        Dim StrWksName As String
+        Dim EmbeddedFirstSeriesValues As Object
+        Dim EmbeddedSeriesValues As String
         Dim SheetNos() As Object
         Dim NoOfSheets As Short
         Dim SheetIndex As Short
@@ -255,28 +255,28 @@ l0:
         Dim i, j As Object
         Dim k As Short
         Dim Desc As String
-        Dim s As Object
-        Dim m As String
-        Dim ChartIndex As Object
-        Dim ChartSeries As Short
-        Dim SerCollCount As Object
-        Dim ChartCollValue As Object
+        Dim FirstSeriesValues As Object
+        Dim AllSeriesValues As String
+        Dim SeriesValues As Object
+        Dim ChartTypeNo As Short
+        Dim SeriesNo As Object
+        Dim ChartSheets As Object
         Dim ChartTitleValue As Object
         Dim Sers As Microsoft.Office.Interop.Excel.Series
 
-        Dim ChartTypeValue As Object
-        Dim ChartTypeA As String
-        Dim ObjType As Short
+        Dim ChartSubType As Object
+        Dim ChartDesc As String
+        Dim ChartCount As Short
 
-        Dim TempShowShapeValueText As String
+        Dim ShapeTexts As String
         Dim ConnectorTest As Boolean
 
-        Dim tempStr As Object
+        Dim ShapeNames As Object
         Dim ShapeCount As Short
         Dim ttemp As Excel.Workbook
 
         SheetNos = GetSheets(StrSheets)
-        tempStr = ""
+        ShapeNames = ""
         instexcel = GetObject(, "excel.application")
         For NoOfSheets = 1 To UBound(SheetNos)
             SheetIndex = SheetNos(NoOfSheets)
@@ -306,24 +306,24 @@ l0:
 
             For i = 1 To wks.UsedRange.Rows.Count
                 For k = 1 To wks.UsedRange.Columns.Count
-                    Dim RowObj As Object
-                    RowObj = wks.UsedRange(i, k)
+                    Dim CellObj As Object
+                    CellObj = wks.UsedRange(i, k)
                     instexcel.StatusBar = "Searching the document for hidden rows..."
-                    If RowObj.Text <> "" And (RowObj.Columns.Hidden Or RowObj.Rows.Hidden) Then
-                        DoUpdate(RowObj.Text & "V")
-                    ElseIf RowObj.Text <> "" Then
-                        DoUpdate(RowObj.Text & "O")
+                    If CellObj.Text <> "" And (CellObj.Columns.Hidden Or CellObj.Rows.Hidden) Then
+                        DoUpdate(CellObj.Text & "V")
+                    ElseIf CellObj.Text <> "" Then
+                        DoUpdate(CellObj.Text & "O")
                     End If
 
                     'code for interior color check
                     instexcel.StatusBar = "Searching for Font Color..."
-                    If Not IsDBNull(RowObj.Interior.Color) Then
-                        DoUpdate(RowObj.Interior.Color)
+                    If Not IsDBNull(CellObj.Interior.Color) Then
+                        DoUpdate(CellObj.Interior.Color)
                     End If
 
                     'code for font color check
-                    If Not IsDBNull(RowObj.Font.Color) Then
-                        DoUpdate(RowObj.Font.Color)
+                    If Not IsDBNull(CellObj.Font.Color) Then
+                        DoUpdate(CellObj.Font.Color)
                     End If
                 Next
             Next
@@ -340,113 +340,113 @@ l0:
                     If CStr(VB.Left(wks.Shapes.Item(ShapeNo).Name, 12)) = "eSignControl" Then
                         ShapeCounts = ShapeCounts - 1
                     Else
-                        tempStr = tempStr & wks.Shapes.Item(ShapeNo).Name & " "
+                        ShapeNames = ShapeNames & wks.Shapes.Item(ShapeNo).Name & " "
                     End If
                 Else
-                    tempStr = tempStr & wks.Shapes.Item(ShapeNo).Name & " "
+                    ShapeNames = ShapeNames & wks.Shapes.Item(ShapeNo).Name & " "
                 End If
             Next ShapeNo
             If ShapeCounts > 0 Then
                 DoUpdate(ShapeCounts)
             End If
-            DoUpdate(tempStr)
+            DoUpdate(ShapeNames)
         Next NoOfSheets
 
         instexcel.StatusBar = "Searching for Chart Data..."
 
-        ObjType = 0
-        ChartSeries = 0
-        ChartCollValue = instexcel.Charts
+        ChartCount = 0
+        ChartTypeNo = 0
+        ChartSheets = instexcel.Charts
         For Each cht In instexcel.Charts
-            ChartTypeA = ""
-            ObjType = ObjType + 1
-            ChartTypeA = ChartTypeA & cht.ChartType
-            ChartTypeA = ChartTypeA & cht.Name
-            ChartTypeA = ChartTypeA & ChartCollValue(cht.Name).SubType
+            ChartDesc = ""
+            ChartCount = ChartCount + 1
+            ChartDesc = ChartDesc & cht.ChartType
+            ChartDesc = ChartDesc & cht.Name
+            ChartDesc = ChartDesc & ChartSheets(cht.Name).SubType
 
-            If ChartCollValue(cht.Name).HasTitle = True Then
-                ChartTypeA = ChartTypeA & ChartCollValue(cht.Name).ChartTitle.Text
+            If ChartSheets(cht.Name).HasTitle = True Then
+                ChartDesc = ChartDesc & ChartSheets(cht.Name).ChartTitle.Text
             End If
-            DoUpdate(ChartTypeA)
+            DoUpdate(ChartDesc)
 
         Next
-        If ObjType > 0 Then DoUpdate(ObjType)
+        If ChartCount > 0 Then DoUpdate(ChartCount)
 
-        For i = 1 To ObjType
+        For i = 1 To ChartCount
 
-            ChartSeries = CShort(ChartCollValue(i).ChartType)       'get chart type of the current chart
-            DoUpdate(ChartSeries)                                   'hash chart type
+            ChartTypeNo = CShort(ChartSheets(i).ChartType)       'get chart type of the current chart
+            DoUpdate(ChartTypeNo)                                   'hash chart type
 
-            If ChartSeries = -4102 Or ChartSeries = 70 Or ChartSeries = 68 Or ChartSeries = 71 _
-            Or ChartSeries = 69 Or ChartSeries = 5 Then
-                Sers = ChartCollValue(i).SeriesCollection.Item(1)   'get the first series
-                ChartIndex = Sers.Values                            'get the values of the series
-                For j = 1 To UBound(ChartIndex)                     'get values one by one
-                    s = s & ChartIndex(j)
+            If ChartTypeNo = -4102 Or ChartTypeNo = 70 Or ChartTypeNo = 68 Or ChartTypeNo = 71 _
+            Or ChartTypeNo = 69 Or ChartTypeNo = 5 Then
+                Sers = ChartSheets(i).SeriesCollection.Item(1)   'get the first series
+                SeriesValues = Sers.Values                            'get the values of the series
+                For j = 1 To UBound(SeriesValues)                     'get values one by one
+                    FirstSeriesValues = FirstSeriesValues & SeriesValues(j)
                 Next
             Else
-                For SerCollCount = 1 To ChartCollValue(i).SeriesCollection.Count
-                    Sers = ChartCollValue(i).SeriesCollection.Item(SerCollCount)
-                    ChartIndex = Sers.Values
-                    For j = 1 To UBound(ChartIndex)
-                        m = m & ChartIndex(j)
+                For SeriesNo = 1 To ChartSheets(i).SeriesCollection.Count
+                    Sers = ChartSheets(i).SeriesCollection.Item(SeriesNo)
+                    SeriesValues = Sers.Values
+                    For j = 1 To UBound(SeriesValues)
+                        AllSeriesValues = AllSeriesValues & SeriesValues(j)
                     Next
                 Next
             End If
 
-            DoUpdate(s)
-            DoUpdate(m)
+            DoUpdate(FirstSeriesValues)
+            DoUpdate(AllSeriesValues)
         Next i
 
         instexcel.StatusBar = "Searching for embedded charts..."
-        ChartSeries = 0
+        ChartTypeNo = 0
         For NoOfSheets = 1 To UBound(SheetNos)
             SheetIndex = SheetNos(NoOfSheets)
             wks = instexcel.ActiveWorkbook.Sheets.Item(1)
             wks = instexcel.ActiveWorkbook.Sheets.Item(SheetIndex)
 
-            ObjType = 0
+            ChartCount = 0
             For i = 1 To wks.Shapes.Count
                 Desc = wks.Shapes.Item(i).Name
                 Desc = VB.Mid(Desc, 1, 5)
                 If Desc = "Chart" Then
                     DoUpdate(Desc)
-                    ObjType = ObjType + 1
+                    ChartCount = ChartCount + 1
                 End If
             Next
-            DoUpdate(ObjType)
+            DoUpdate(ChartCount)
 
             'Hash the embedded charts of the sheet
-            For i = 1 To ObjType
+            For i = 1 To ChartCount
                 ChtObj = wks.ChartObjects(i)
-                ChartSeries = CShort(wks.ChartObjects(i).Chart.ChartType)
-                DoUpdate(ChartSeries)
+                ChartTypeNo = CShort(wks.ChartObjects(i).Chart.ChartType)
+                DoUpdate(ChartTypeNo)
                 If wks.ChartObjects(i).Chart.HasTitle Then
                     ChartTitleValue = wks.ChartObjects(i).Chart.ChartTitle.Text
                     DoUpdate(ChartTitleValue)
                 End If
-                ChartTypeValue = wks.ChartObjects(i).Chart.SubType
+                ChartSubType = wks.ChartObjects(i).Chart.SubType
 
-                DoUpdate(ChartTypeValue)
+                DoUpdate(ChartSubType)
 
-                If ChartSeries = -4102 Or ChartSeries = 70 Or ChartSeries = 68 Or ChartSeries = 71 _
-               Or ChartSeries = 69 Or ChartSeries = 5 Then
+                If ChartTypeNo = -4102 Or ChartTypeNo = 70 Or ChartTypeNo = 68 Or ChartTypeNo = 71 _
+               Or ChartTypeNo = 69 Or ChartTypeNo = 5 Then
                     Sers = ChtObj.Chart.SeriesCollection.Item(1)
-                    ChartIndex = Sers.Values
-                    For j = 1 To UBound(ChartIndex)
-                        Orgi = Orgi & ChartIndex(j)
+                    SeriesValues = Sers.Values
+                    For j = 1 To UBound(SeriesValues)
+                        EmbeddedFirstSeriesValues = EmbeddedFirstSeriesValues & SeriesValues(j)
                     Next
                 Else
-                    For SerCollCount = 1 To ChtObj.Chart.SeriesCollection.Count
-                        Sers = ChtObj.Chart.SeriesCollection.Item(SerCollCount)
-                        ChartIndex = Sers.Values
-                        For j = 1 To UBound(ChartIndex)
-                            StrWksName = StrWksName & ChartIndex(j)
+                    For SeriesNo = 1 To ChtObj.Chart.SeriesCollection.Count
+                        Sers = ChtObj.Chart.SeriesCollection.Item(SeriesNo)
+                        SeriesValues = Sers.Values
+                        For j = 1 To UBound(SeriesValues)
+                            EmbeddedSeriesValues = EmbeddedSeriesValues & SeriesValues(j)
                         Next
                     Next
                 End If
-                DoUpdate(Orgi)
-                DoUpdate(StrWksName)
+                DoUpdate(EmbeddedFirstSeriesValues)
+                DoUpdate(EmbeddedSeriesValues)
 
             Next
         Next NoOfSheets
@@ -459,10 +459,10 @@ l0:
         ShapeCount = 0
         For NoOfSheets = 1 To UBound(SheetNos)
             Dim ShapeNm As Object
-            Dim FirstTemp As Object
-            Dim TempShapeDetails As Object
-            Dim ThirdTemp As Object
-            Dim FourthTemp As String
+            Dim LinePrefix As Object
+            Dim FreeformPrefix As Object
+            Dim ChartPrefix As Object
+            Dim WordArtPrefix As String
 
             SheetIndex = SheetNos(NoOfSheets)
             wks = instexcel.ActiveWorkbook.Sheets.Item(1)
@@ -487,21 +487,21 @@ l0:
 
                     End If
                     ShapeNm = wks.Shapes.Item(ShapeIndex).Name
-                    FirstTemp = Trim(VB.Mid(ShapeNm, 1, 4))
-                    TempShapeDetails = Trim(VB.Mid(ShapeNm, 1, 8))
-                    ThirdTemp = Trim(VB.Mid(ShapeNm, 1, 5))
-                    FourthTemp = Trim(VB.Mid(ShapeNm, 1, 7))
+                    LinePrefix = Trim(VB.Mid(ShapeNm, 1, 4))
+                    FreeformPrefix = Trim(VB.Mid(ShapeNm, 1, 8))
+                    ChartPrefix = Trim(VB.Mid(ShapeNm, 1, 5))
+                    WordArtPrefix = Trim(VB.Mid(ShapeNm, 1, 7))
                     ConnectorTest = wks.Shapes.Item(ShapeIndex).Connector
                     If wks.Shapes.Item(ShapeIndex).Type <> Microsoft.Office.Core.MsoShapeType.msoOLEControlObject Then
-                        If FourthTemp = "WordArt" Then
+                        If WordArtPrefix = "WordArt" Then
                             DoUpdate(wks.Shapes.Item(ShapeIndex).TextEffect.Text)
-                        ElseIf FirstTemp <> "Line" Then
-                            If TempShapeDetails <> "Freeform" Then
-                                If ThirdTemp <> "Chart" Then
+                        ElseIf LinePrefix <> "Line" Then
+                            If FreeformPrefix <> "Freeform" Then
+                                If ChartPrefix <> "Chart" Then
                                     If ConnectorTest = False Then
                                         On Error Resume Next
-                                        TempShowShapeValueText = TempShowShapeValueText & " " & wks.Shapes.Item(ShapeIndex).TextFrame.Characters.Text
-                                        DoUpdate(TempShowShapeValueText)
+                                        ShapeTexts = ShapeTexts & " " & wks.Shapes.Item(ShapeIndex).TextFrame.Characters.Text
+                                        DoUpdate(ShapeTexts)
                                     End If
                                     On Error GoTo l0
                                 End If
@@ -529,39 +529,39 @@ l0:
 
 
     Private Function GetSheets(ByRef StrSecVals As String) As Object
-        Dim strtSht() As Object
+        Dim SheetNos() As Object
         Dim NoOfSheets As Short
         Dim Start As Short
-        Dim Tempstr As String
+        Dim Remaining As String
 
         If StrSecVals = vbNullString Then
             For NoOfSheets = 1 To instexcel.ActiveWorkbook.Sheets.Count
-                ReDim Preserve strtSht(NoOfSheets)
-                strtSht(NoOfSheets) = NoOfSheets
+                ReDim Preserve SheetNos(NoOfSheets)
+                SheetNos(NoOfSheets) = NoOfSheets
             Next NoOfSheets
-            GetSheets = VB6.CopyArray(strtSht)
+            GetSheets = VB6.CopyArray(SheetNos)
             Exit Function
         End If
 
         If InStr(StrSecVals, ",") = 0 Then
-            ReDim Preserve strtSht(1)
-            strtSht(1) = Val(StrSecVals)
-            GetSheets = VB6.CopyArray(strtSht)
+            ReDim Preserve SheetNos(1)
+            SheetNos(1) = Val(StrSecVals)
+            GetSheets = VB6.CopyArray(SheetNos)
             Exit Function
         End If
 
-        Tempstr = StrSecVals
-        For Start = 1 To Len(Tempstr) - 1
-            ReDim Preserve strtSht(Start)
-            strtSht(Start) = CStr(Mid(Tempstr, 1, InStr(Tempstr, ",") - 1))
-            Tempstr = CStr(Mid(Tempstr, InStr(Tempstr, ",") + 1))
-            If InStr(Tempstr, ",") = 0 Then
-                ReDim Preserve strtSht(Start + 1)
-                strtSht(Start + 1) = Tempstr
+        Remaining = StrSecVals
+        For Start = 1 To Len(Remaining) - 1
+            ReDim Preserve SheetNos(Start)
+            SheetNos(Start) = CStr(Mid(Remaining, 1, InStr(Remaining, ",") - 1))
+            Remaining = CStr(Mid(Remaining, InStr(Remaining, ",") + 1))
+            If InStr(Remaining, ",") = 0 Then
+                ReDim Preserve SheetNos(Start + 1)
+                SheetNos(Start + 1) = Remaining
                 Exit For
             End If
         Next Start
-        GetSheets = VB6.CopyArray(strtSht)
+        GetSheets = VB6.CopyArray(SheetNos)
 
     End Function
 
