@@ -33,27 +33,27 @@ Friend Class frmSections
     End Sub
 
     Private Sub cmdHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHelp.Click
-            Dim strError As String
-            strError = "Authenticate sheets : All the existing sheets are listed in the box, Select the sheets or the option Whole Workbook to authenticate."
+            Dim strHelp As String
+            strHelp = "Authenticate sheets : All the existing sheets are listed in the box, Select the sheets or the option Whole Workbook to authenticate."
 
-            MsgBox(strError, MsgBoxStyle.Information)
+            MsgBox(strHelp, MsgBoxStyle.Information)
     End Sub
 
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
             Dim LngCtr
-            Dim WholeBook
+            Dim SheetList
             If chkWholeDoc.CheckState = System.Windows.Forms.CheckState.Unchecked Then
                 For LngCtr = 1 To instexcel.ActiveWorkbook.Sheets.Count
                     If lstSections.GetItemChecked(LngCtr - 1) Then
                         ' Sheet numbers are 1-based and list rows 0-based, so this relies on Load
                         ' filling the list in sheet order. With sheets 1 and 3 checked the result
                         ' is "1,3".
-                        WholeBook = WholeBook & IIf(WholeBook = Nothing, Nothing, ",") & LngCtr
+                        SheetList = SheetList & IIf(SheetList = Nothing, Nothing, ",") & LngCtr
                     End If
                 Next LngCtr
             End If
 
-            StrSheets = WholeBook
+            StrSheets = SheetList
             ' If no sheet is checked and the whole workbook is not chosen, a message is shown and
             ' the dialog stays open.
             If StrSheets = CStr(Nothing) And chkWholeDoc.CheckState <> System.Windows.Forms.CheckState.Checked Then
@@ -67,7 +67,6 @@ Friend Class frmSections
 
     Private Sub frmSections_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             Dim KeyCode As Short = eventArgs.KeyCode
-            Dim Shift As Short = eventArgs.KeyData \ &H10000
             If KeyCode = System.Windows.Forms.Keys.F1 Then
                 cmdHelp_Click(cmdHelp, New System.EventArgs())
             End If
@@ -94,16 +93,16 @@ Friend Class frmSections
 
     Private Sub lstSections_ItemCheck(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ItemCheckEventArgs) Handles lstSections.ItemCheck
             Dim LngCtr As Short
-            Dim strSectionChecked As Boolean
+            Dim blnSectionChecked As Boolean
             For LngCtr = 0 To lstSections.Items.Count - 1
                 If lstSections.GetSelected(LngCtr) Then
-                    strSectionChecked = True
+                    blnSectionChecked = True
                     Exit For
                 End If
             Next LngCtr
             ' A selected row gives 0 (Unchecked). With none selected, Not False is -1 and Abs
             ' makes it 1 (Checked).
-            chkWholeDoc.CheckState = Math.Abs(CInt(Not strSectionChecked))
+            chkWholeDoc.CheckState = Math.Abs(CInt(Not blnSectionChecked))
     End Sub
 
     Private Sub LoadResourceStrings()
