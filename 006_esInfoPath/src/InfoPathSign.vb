@@ -40,9 +40,6 @@ Public Class InfoPathSign
             Dim strHash As String
             Dim binDoc() As Byte
             Dim domDoc As MSXML2.DOMDocument
-            Dim strConHash As String
-            Dim strConHashTemp1 As String
-            Dim strConHashTemp2 As String
             ' The count check above makes index 0 the only open form.
             InfoDoc = IPApp.XDocuments(0)
             If Not InfoDoc Is Nothing Then
@@ -53,18 +50,17 @@ Public Class InfoPathSign
                 End If
                 domDoc = InfoDoc.DOM
                 If Not domDoc Is Nothing Then
-                    strConHashTemp1 = domDoc.xml
+                    strHash = domDoc.xml
                     ' Each cleanup step works on the previous step's output: nil markers, then
                     ' stamps, then signatures.
-                    strConHashTemp2 = ProcessJunk(strConHashTemp1)
-                    strConHash = ProcesseSigns(strConHashTemp2)
-                    strHash = ProcessDigitalSigns(strConHash)
+                    strHash = ProcessJunk(strHash)
+                    strHash = ProcesseSigns(strHash)
+                    strHash = ProcessDigitalSigns(strHash)
                     ' The hash covers UTF-16 bytes, two per character, so signing and checking
                     ' must both use this encoding.
                     binDoc = System.Text.Encoding.Unicode.GetBytes(strHash)
                     SignObj.GrabBytes(binDoc)
                     SignObj.FinishGrab()
-                    strConHash = Nothing
                 End If
                 domDoc = Nothing
             End If
