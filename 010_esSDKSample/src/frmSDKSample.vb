@@ -90,13 +90,11 @@ Public Class frmSDKSample
         Dim Name As String
         Dim Org As String
 
-        VeldaTix1.GetSignerDetailsEx(Name, Org, OrgUnit, City, State, Country, eMail, Location)
+        VeldaTix1.GetSignerDetailsEx(Name, OrgUnit, Org, City, State, Country, eMail, Location)
 
         txtSignerName.Text = Name
-        ' These go by position, not by name: the second value lands in txtOrgUnit and the third in
-        ' txtOrg, matching the order SetSignerDetailsEx was given them.
-        txtOrgUnit.Text = Org
-        txtOrg.Text = OrgUnit
+        txtOrgUnit.Text = OrgUnit
+        txtOrg.Text = Org
         txtCity.Text = City
         txtState.Text = State
         txtCountry.Text = Country
