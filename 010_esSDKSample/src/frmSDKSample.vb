@@ -117,10 +117,8 @@ Public Class frmSDKSample
             ' what it held at capture.
             VeldaTix1.HashData = txtHashData.Text
 
-            Dim verifyResult As Long = VeldaTix1.VerifyContents()
-
             ' Results other than 0, 1 and 2 show no message.
-            Select Case verifyResult
+            Select Case VeldaTix1.VerifyContents()
 
                 Case 0
                     MsgBox("Hashed content not changed after signing.", vbInformation, "VeldaTix")
@@ -192,8 +190,7 @@ Public Class frmSDKSample
     Private memImage As System.Drawing.Bitmap
     Private Sub PrintDoc1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc1.PrintPage
         ' This prints the captured form image on a single page.
-        Dim g As Graphics = e.Graphics
-        g.DrawImage(memImage, 0, 0)
+        e.Graphics.DrawImage(memImage, 0, 0)
         '        Set e.HasMorePages to True if there is more data to print
         e.HasMorePages = False
     End Sub
@@ -455,9 +452,7 @@ Public Class frmSDKSample
     End Function
 
     Private Sub txtEnlargementFactor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEnlargementFactor.KeyPress
-        Dim ValReturn As Integer
-        ValReturn = NumberOnly(Convert.ToInt32(e.KeyChar), txtEnlargementFactor.Text, False)
         ' A return of 0 replaces the typed character with NUL.
-        e.KeyChar = ChrW(ValReturn)
+        e.KeyChar = ChrW(NumberOnly(Convert.ToInt32(e.KeyChar), txtEnlargementFactor.Text, False))
     End Sub
 End Class
