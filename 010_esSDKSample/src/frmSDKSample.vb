@@ -194,29 +194,15 @@ Public Class frmSDKSample
         '        Set e.HasMorePages to True if there is more data to print
         e.HasMorePages = False
     End Sub
-    Private Declare Auto Function BitBlt Lib "gdi32.dll" (ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Boolean
 
     Private Sub BuildFormImage()
-        Const SRCCOPY As Int32 = &HCC0020
-
         Dim gSource As System.Drawing.Graphics
-        Dim gDest As System.Drawing.Graphics
-        Dim hSourceDC As IntPtr
-        Dim hDestDC As IntPtr
         ' Make a bitmap for the form image.
         gSource = CreateGraphics()
         Dim sz As Size = Me.Size
         ' Passing the screen Graphics gives the bitmap the screen's resolution.
         If memImage IsNot Nothing Then memImage.Dispose()
         memImage = New Bitmap(sz.Width, sz.Height, gSource)
-
-        ' Get the bitmap's graphics context.
-        gDest = Graphics.FromImage(memImage)
-
-        ' Get device contexts for bit-blit.
-        hSourceDC = gSource.GetHdc()
-        hDestDC = gDest.GetHdc()
-
 
         ' The bitmap is the size of the outer window, but only the client area is copied from its
         ' top-left corner, so the rest of the bitmap stays unpainted.
@@ -225,10 +211,7 @@ Public Class frmSDKSample
         End Using
 
         ' Free GDI resources.
-        gSource.ReleaseHdc(hSourceDC)
-        gDest.ReleaseHdc(hDestDC)
         gSource.Dispose()
-        gDest.Dispose()
     End Sub
 
     Private Sub cmdGetSignData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetSignData.Click
