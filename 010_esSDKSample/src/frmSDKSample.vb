@@ -280,7 +280,7 @@ Public Class frmSDKSample
         cmbBut.SelectedIndex = 3
         ' This is the set of characters NumberOnly accepts on every key press in
         ' txtEnlargementFactor.
-        iSTR = "0123456789"
+        AllowedChars = "0123456789"
 
         Dim DeviceType As String
         DeviceType = VeldaTix1.ConnectedDevice
@@ -408,29 +408,29 @@ Public Class frmSDKSample
 
     End Sub
 
-    Dim iSTR As String
+    Dim AllowedChars As String
     ''' <summary>
     ''' Returns the key code to keep it, or 0 to drop it. Backspace always passes. Enter first moves
     ''' focus with Tab and is then dropped, since it is not in the allowed set.
     ''' </summary>
-    Private Function NumberOnly(ByVal KeyA As Integer, Optional ByVal TxtVal As String = "", Optional ByVal NoDecimals As Boolean = True) As Integer
+    Private Function NumberOnly(ByVal KeyAscii As Integer, Optional ByVal TxtVal As String = "", Optional ByVal NoDecimals As Boolean = True) As Integer
         Dim ValueStr As String = ""
 
-        If KeyA = 8 Or KeyA = 13 Then '        Enter and backspace not to be cancelled with the rest
-            If KeyA = 13 Then '          Pressing ENTER will TAB to the next field
+        If KeyAscii = 8 Or KeyAscii = 13 Then '        Enter and backspace not to be cancelled with the rest
+            If KeyAscii = 13 Then '          Pressing ENTER will TAB to the next field
                 SendKeys.Send("{Tab}")
             Else
-                Return KeyA
+                Return KeyAscii
             End If
         End If
 
         If NoDecimals Then
-            ValueStr = iSTR
+            ValueStr = AllowedChars
         Else
             'if No Decimal no need to check for first entry. If is allow to have decimals then check:            
-            ValueStr = IIf(InStr(TxtVal, ".") <> 0, iSTR, iSTR & ".")
+            ValueStr = IIf(InStr(TxtVal, ".") <> 0, AllowedChars, AllowedChars & ".")
         End If
-        NumberOnly = IIf(InStr(ValueStr, Chr(KeyA)) = 0, 0, KeyA) 'If is a Non-numeric and not allow decimals then kill it!
+        NumberOnly = IIf(InStr(ValueStr, Chr(KeyAscii)) = 0, 0, KeyAscii) 'If is a Non-numeric and not allow decimals then kill it!
 
     End Function
 
