@@ -39,10 +39,7 @@ Friend Class frmSample
 	
 	
 	Private Sub cmdGetSignData_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdGetSignData.Click
-		Dim structSignData As String
-		
-		structSignData = esCapture1.GetSignData
-		MsgBox(structSignData, MsgBoxStyle.OKOnly, Nothing)
+		MsgBox(esCapture1.GetSignData, MsgBoxStyle.OKOnly, Nothing)
 	End Sub
 	
 	Private Sub cmdReset_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReset.Click
@@ -111,15 +108,12 @@ Friend Class frmSample
 	End Sub
 	
 	Private Sub cmdVerifyDocument_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdVerifyDocument.Click
-		Dim RetVal As Integer
-		
 		' Nothing is shown until a signature exists. VerifyContents returns 0 (unchanged), 1
 		' (changed) or 2 (no hashing); other values show nothing.
 		If esCapture1.IsSigned = 1 Then
 			esCapture1.HashData = txtHashData.Text
-			RetVal = esCapture1.VerifyContents
 			
-			Select Case RetVal
+			Select Case esCapture1.VerifyContents
 				
 				Case 0
 					MsgBox("Hashed content not changed after signing.", MsgBoxStyle.Information, "VeldaTix")
