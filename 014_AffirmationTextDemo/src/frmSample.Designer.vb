@@ -20,7 +20,7 @@
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
 	Public ToolTip1 As System.Windows.Forms.ToolTip
-	Public WithEvents optMedium As System.Windows.Forms.RadioButton
+	Public WithEvents optLarge As System.Windows.Forms.RadioButton
 	Public WithEvents optSmall As System.Windows.Forms.RadioButton
 	Public WithEvents Frame1 As System.Windows.Forms.Panel
 	Public WithEvents txtDisplayText As System.Windows.Forms.TextBox
@@ -36,7 +36,7 @@
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSample))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.Frame1 = New System.Windows.Forms.Panel
-        Me.optMedium = New System.Windows.Forms.RadioButton
+        Me.optLarge = New System.Windows.Forms.RadioButton
         Me.optSmall = New System.Windows.Forms.RadioButton
         Me.txtDisplayText = New System.Windows.Forms.TextBox
         Me.cmdStart = New System.Windows.Forms.Button
@@ -57,7 +57,7 @@
         'Frame1
         '
         Me.Frame1.BackColor = System.Drawing.SystemColors.Control
-        Me.Frame1.Controls.Add(Me.optMedium)
+        Me.Frame1.Controls.Add(Me.optLarge)
         Me.Frame1.Controls.Add(Me.optSmall)
         Me.Frame1.Cursor = System.Windows.Forms.Cursors.Default
         Me.Frame1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -68,20 +68,20 @@
         Me.Frame1.Size = New System.Drawing.Size(149, 17)
         Me.Frame1.TabIndex = 6
         '
-        'optMedium
+        'optLarge
         '
-        Me.optMedium.BackColor = System.Drawing.SystemColors.Control
-        Me.optMedium.Cursor = System.Windows.Forms.Cursors.Default
-        Me.optMedium.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.optMedium.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.optMedium.Location = New System.Drawing.Point(72, 0)
-        Me.optMedium.Name = "optMedium"
-        Me.optMedium.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.optMedium.Size = New System.Drawing.Size(57, 17)
-        Me.optMedium.TabIndex = 8
-        Me.optMedium.TabStop = True
-        Me.optMedium.Text = "Large"
-        Me.optMedium.UseVisualStyleBackColor = False
+        Me.optLarge.BackColor = System.Drawing.SystemColors.Control
+        Me.optLarge.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optLarge.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optLarge.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optLarge.Location = New System.Drawing.Point(72, 0)
+        Me.optLarge.Name = "optLarge"
+        Me.optLarge.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optLarge.Size = New System.Drawing.Size(57, 17)
+        Me.optLarge.TabIndex = 8
+        Me.optLarge.TabStop = True
+        Me.optLarge.Text = "Large"
+        Me.optLarge.UseVisualStyleBackColor = False
         '
         'optSmall
         '

@@ -48,9 +48,9 @@ Friend Class frmSample
 			If optSmall.Checked = True Then
 				'Create the screen, and display the first set of text to be displayed with the selected font size.
 				Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_NEXT, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any questions about the information it contains. If I am at risk for spreading the virus known to cause AIDS or other diseases, I agree not to donate blood or plasma to be given to", EPADINKCTRLLib.FontSize.FS_SMALL, 1001)
-			ElseIf optMedium.Checked = True Then 
-				' optMedium is the button labelled Large. Its pages are shorter, so the same text
-				' takes six screens instead of three.
+			ElseIf optLarge.Checked = True Then 
+				' Large print: its pages are shorter, so the same text takes six screens instead of
+				' three.
 				Pad1.CreateScreen(EPADINKCTRLLib.ScreenType.ST_TEXTONLY, EPADINKCTRLLib.ButtonType.BT_NEXT, "DONOR CONSENT : I have read What You Must Know Before Giving Blood and any additional information sheets provided today, and have had a chance to ask any", EPADINKCTRLLib.FontSize.FS_MEDIUM, 1001)
 			End If
 		Else
@@ -162,7 +162,7 @@ Friend Class frmSample
 				End If
 			End If
 			
-		ElseIf optMedium.Checked = True Then 
+		ElseIf optLarge.Checked = True Then 
 			
 			'Beginning of the Demo if the user chooses Medium size text to be displayed
 			If eventArgs.screenID = 1001 Then

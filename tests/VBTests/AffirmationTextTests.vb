@@ -35,7 +35,7 @@ Public Class AffirmationTextTests
 
 	<Fact>
 	Public Sub LargePrintPagesTheWholeTextOnSixPages()
-		form.optMedium.Checked = True
+		form.optLarge.Checked = True
 		Dim pages = PageThrough()
 		Assert.Equal(6, pages.Count)
 		Assert.Equal(form.txtDisplayText.Text, String.Join(" ", pages))
@@ -53,11 +53,11 @@ Public Class AffirmationTextTests
 	<Fact>
 	Public Sub DoneClosesThePadAndSignsInTheBox()
 		PageThrough()
-		Assert.False(form.optMedium.Enabled)
+		Assert.False(form.optLarge.Enabled)
 		Stylus.TapPad("Done")
 		Assert.False(Stylus.Pad.Visible)
 		Assert.True(form.cmdStart.Enabled)
-		Assert.True(form.optMedium.Enabled)
+		Assert.True(form.optLarge.Enabled)
 		Stylus.Scribble(form.esCapture1.Controls(0))
 		Assert.Equal(1, form.esCapture1.IsSigned)
 	End Sub
