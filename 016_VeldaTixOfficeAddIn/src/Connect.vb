@@ -196,15 +196,13 @@ Imports Microsoft.Office.Core
 
 	Public Sub MSWordVerifyAllSignatures(ByVal control As Microsoft.Office.Core.IRibbonControl)
 		Dim obj
-		Dim success As Boolean
 		On Error GoTo ErrorHandler
 
 		obj = CreateObject("esWord.eSignWord")
 		If Not obj Is Nothing Then
 			obj.SetMSWordObject(Me.WordApp)
-			success = obj.VerifyAllSigns
 			' A false result shows no message here.
-			If success Then MsgBox("Signature(s) verified successfully.", vbInformation, "VeldaTix")
+			If obj.VerifyAllSigns Then MsgBox("Signature(s) verified successfully.", vbInformation, "VeldaTix")
 			obj = Nothing
 		End If
 		Exit Sub
@@ -266,13 +264,13 @@ Imports Microsoft.Office.Core
     End Function
 
     Private Sub WordApp_DocumentBeforePrint(ByVal Doc As Microsoft.Office.Interop.Word.Document, ByRef Cancel As Boolean) Handles WordApp.DocumentBeforePrint
-        Dim sValidateOnOpen As String
+        Dim sValidateOnPrint As String
 		Dim obj
 		On Error GoTo ErrorHandler
 		' Only the exact string "True" turns on verification. Any other value, including "true",
 		' lets printing go ahead without checking.
-		GetKeyValue("Software\VeldaTix\Desktop\8.0\Plug-in Settings\Word", "ValidateOnPrint", sValidateOnOpen)
-		If sValidateOnOpen = "True" Then
+		GetKeyValue(RegPathPlugin, "ValidateOnPrint", sValidateOnPrint)
+		If sValidateOnPrint = "True" Then
 			'use the plug-in instance for word
 			obj = CreateObject("esWord.eSignWord")
 			If Not obj Is Nothing Then
@@ -298,7 +296,7 @@ Imports Microsoft.Office.Core
 		Dim obj
 		On Error GoTo ErrorHandler
 		' Same rule as printing: only "True" turns on checking before a save.
-		GetKeyValue("Software\VeldaTix\Desktop\8.0\Plug-in Settings\Word", "ValidateOnSave", sValidateOnSave)
+		GetKeyValue(RegPathPlugin, "ValidateOnSave", sValidateOnSave)
 		If sValidateOnSave = "True" Then
 			'use the plug-in instance for word
 			obj = CreateObject("esWord.eSignWord")
