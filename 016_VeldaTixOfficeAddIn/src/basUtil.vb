@@ -7,13 +7,13 @@ Module basUtil
     Public Const RegPathPlugin As String = "Software\VeldaTix\Desktop\8.0\Plug-in Settings\Word"
     Public Const RegLangPath As String = "Software\VeldaTix\Desktop\8.0"
 
-    Public Function GetKeyValue(ByVal KeyName As String, ByVal SubKeyRef As String, ByRef KeyVal As String) As Boolean
-        Dim isUserKey As Microsoft.Win32.RegistryKey
-        isUserKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(KeyName, False)
-        If Not CBool(isUserKey Is Nothing) Then
+    Public Function GetKeyValue(ByVal KeyName As String, ByVal ValueName As String, ByRef KeyVal As String) As Boolean
+        Dim UserKey As Microsoft.Win32.RegistryKey
+        UserKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(KeyName, False)
+        If Not UserKey Is Nothing Then
             ' An absent value under an existing key sets KeyVal to Nothing.
-            KeyVal = CType(isUserKey.GetValue(SubKeyRef), String)
-            isUserKey.Close()
+            KeyVal = CType(UserKey.GetValue(ValueName), String)
+            UserKey.Close()
         Else
             KeyVal = "False"
         End If
