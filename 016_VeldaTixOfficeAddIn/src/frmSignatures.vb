@@ -8,11 +8,10 @@ Public Class frmSignatures
         Me.Close()
     End Sub
 
-    Private Sub frmSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSignatures_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any error ends loading quietly, keeping the entries added so far.
         On Error GoTo L0
 
-        Dim sTag As String
         Dim esignObj As Object
 
         For Each ish In CType(MSWordObject, Word.Application).ActiveDocument.InlineShapes
@@ -21,8 +20,7 @@ Public Class frmSignatures
                     esignObj = ish.OLEFormat.Object
                     ' Only fields reporting IsSigned = 0 are listed.
                     If esignObj.IsSigned = 0 Then
-                        sTag = ish.AlternativeText
-                        lstSignatures.Items.Add(sTag)
+                        lstSignatures.Items.Add(ish.AlternativeText)
                     End If
                     esignObj = Nothing
                 End If
@@ -43,8 +41,7 @@ L0:
         ' With nothing selected, the form stays open.
         If lstSignatures.SelectedIndex >= 0 Then
             Cancelled = False
-            Dim sSignName As String = lstSignatures.Text
-            SignName = sSignName
+            SignName = lstSignatures.Text
             Me.Close()
         End If
 L0:
@@ -52,15 +49,13 @@ L0:
 
     Private Sub lstSignatures_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstSignatures.SelectedIndexChanged
         On Error GoTo L0
-        Dim sSelText As String
 
         For Each ish In CType(MSWordObject, Word.Application).ActiveDocument.InlineShapes
             If ish.Type = Word.WdInlineShapeType.wdInlineShapeEmbeddedOLEObject Then
                 If ish.OLEFormat.ProgID = "eSign.eSignObj.1" Then
-                    sSelText = lstSignatures.Text
                     ' Matching is by alternative text, so with duplicate texts the first such
                     ' field is always the one activated.
-                    If ish.AlternativeText = sSelText Then
+                    If ish.AlternativeText = lstSignatures.Text Then
                         ish.Select()
                         ish.OLEFormat.DoVerb(Word.WdOLEVerb.wdOLEVerbUIActivate)
                         ' Returning here is what skips the message below, because reaching L0 by
