@@ -10,13 +10,13 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
     Private Declare Function GetTickCount Lib "kernel32" () As Integer
     Private m_FormString As String
 
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Class_Initialize()
 
     End Sub
 
     Public Sub New()
         MyBase.New()
-        Class_Initialize_Renamed()
+        Class_Initialize()
     End Sub
     Private Function VerifyDocument1(ByRef SignString As String, ByRef ContentString As String, ByRef HVersion As Byte) As Short
         On Error GoTo errHnd
@@ -32,11 +32,11 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
         If (SignString <> vbNullString) Then
             signpack = GetDataFromBase64String(SignString)
 
-            Const text As String = "YOUR_SIGN_KEY"
-            Dim tmpBytes() As Byte
-            tmpBytes = System.Text.Encoding.Unicode.GetBytes(text)
+            Const SignKey As String = "YOUR_SIGN_KEY"
+            Dim KeyBytes() As Byte
+            KeyBytes = System.Text.Encoding.Unicode.GetBytes(SignKey)
 
-            Decrypt(tmpBytes(0), UBound(tmpBytes) + 1, signpack, (UBound(signpack) + 1) \ 8)
+            Decrypt(KeyBytes(0), UBound(KeyBytes) + 1, signpack, (UBound(signpack) + 1) \ 8)
 
             eSignVersion = signpack(81)
 
@@ -57,16 +57,16 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
                 MD5_Destroy(ContextMD5Index)
 
                 bMatch = True
-                Dim lastBit As Boolean = True
+                Dim bNoHash As Boolean = True
                 For ByteIndex = 0 To 15
                     bMatch = bMatch And (ContentMD5(ByteIndex) = signpack(ByteIndex + 49))
 
-                    lastBit = lastBit And (signpack(ByteIndex + 49) = 0)
+                    bNoHash = bNoHash And (signpack(ByteIndex + 49) = 0)
                     SignHex = SignHex & VB6.Format(Hex(signpack(ByteIndex + 49)), "@@")
                     ContentHex = ContentHex & VB6.Format(Hex(ContentMD5(ByteIndex)), "@@")
                 Next
 
-                If (lastBit = True) Then
+                If (bNoHash = True) Then
                     VerifyDocument1 = 3
                 ElseIf (bMatch) Then
                     VerifyDocument1 = 0
