@@ -80,16 +80,16 @@ Module Base64Enc
         Base64Index(63) = "/"
         Base64Index(64) = "="
     End Sub
-    Function GetDataFromBase64String(ByRef str_Renamed As String) As Byte()
+    Function GetDataFromBase64String(ByRef Base64Str As String) As Byte()
         Dim Digits() As Byte
         Dim tmpDigits() As Byte
         Dim tmpRet() As Byte
         Dim i As Integer, j As Integer, k As Integer, ByteCount As Integer
 
-        Dim NumBytesss As Integer
+        Dim NumBytes As Integer
         If Base64Index(0) <> "A" Then InitBase64Index()
 
-        tmpDigits = System.Text.Encoding.Unicode.GetBytes(str_Renamed)
+        tmpDigits = System.Text.Encoding.Unicode.GetBytes(Base64Str)
         ByteCount = (UBound(tmpDigits) + 1) / 2
         ReDim Digits(ByteCount - 1)
 
@@ -108,8 +108,8 @@ Module Base64Enc
                 Digits(i / 2) = 64
             End If
         Next i
-        NumBytesss = ByteCount * 0.75
-        ReDim tmpRet(NumBytesss - 1)
+        NumBytes = ByteCount * 0.75
+        ReDim tmpRet(NumBytes - 1)
         j = 0
         For i = 0 To ByteCount - 1 Step 4
             tmpRet(j) = ((Digits(i) And 63) * 4) + ((Digits(i + 1) And 48) \ 16)
@@ -120,7 +120,7 @@ Module Base64Enc
         Dim iEnd As Integer
         If ByteCount > 0 Then iEnd = IIf(Digits(ByteCount - 1) = 64, IIf(Digits(ByteCount - 2) = 64, 2, 1), 0)
         If iEnd Then
-            ReDim Preserve tmpRet(NumBytesss - 1 - iEnd)
+            ReDim Preserve tmpRet(NumBytes - 1 - iEnd)
         End If
         GetDataFromBase64String = VB6.CopyArray(tmpRet)
     End Function
