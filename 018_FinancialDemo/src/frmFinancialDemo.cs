@@ -235,14 +235,11 @@ namespace FinancialDemo
                 // first attribute, in the order Slicks, One2One, Survey. A missing node or
                 // attribute throws inside this try and is reported the same way as a malformed
                 // file.
-                string strNodeValue = xmlNode.ChildNodes.Item(0).Attributes.Item(0).InnerText;
-                radioSlicks.Text = strNodeValue;
+                radioSlicks.Text = xmlNode.ChildNodes.Item(0).Attributes.Item(0).InnerText;
 
-                strNodeValue = xmlNode.ChildNodes.Item(1).Attributes.Item(0).InnerText;
-                radioOne2One.Text = strNodeValue;
+                radioOne2One.Text = xmlNode.ChildNodes.Item(1).Attributes.Item(0).InnerText;
 
-                strNodeValue = xmlNode.ChildNodes.Item(2).Attributes.Item(0).InnerText;
-                radioSurvey.Text = strNodeValue;
+                radioSurvey.Text = xmlNode.ChildNodes.Item(2).Attributes.Item(0).InnerText;
             }
             catch
             {
@@ -745,8 +742,6 @@ namespace FinancialDemo
                     //Add this bitmap to the collection and get back it's position
                     idArray[J] = objSlicksBitmaps.Add(myImage);
                     J += 1;
-
-                    myImage = null;
                 }
             }
 
