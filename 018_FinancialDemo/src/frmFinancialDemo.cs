@@ -1411,10 +1411,10 @@ namespace FinancialDemo
 
             // Each colour string is parsed once here instead of once per channel; the result is
             // the same.
-            var R1 = ColorTranslator.FromHtml(FirstButBGColor);
-            var R2 = ColorTranslator.FromHtml(FirstButForeColor);
-            var R3 = ColorTranslator.FromHtml(SecondButBGColor);
-            var R4 = ColorTranslator.FromHtml(SecondButForeColor);
+            var firstButBackground = ColorTranslator.FromHtml(FirstButBGColor);
+            var firstButForeground = ColorTranslator.FromHtml(FirstButForeColor);
+            var secondButBackground = ColorTranslator.FromHtml(SecondButBGColor);
+            var secondButForeground = ColorTranslator.FromHtml(SecondButForeColor);
 
             TextBGColor.Red = ColorTranslator.FromHtml(TxtWidgetBGColor).R;
             TextBGColor.Green = ColorTranslator.FromHtml(TxtWidgetBGColor).G;
@@ -1424,21 +1424,21 @@ namespace FinancialDemo
             TextForeColor.Green = ColorTranslator.FromHtml(TxtWidgetForeColor).G;
             TextForeColor.Blue = ColorTranslator.FromHtml(TxtWidgetForeColor).B;
 
-            FirstButBackColor.Red = R1.R;
-            FirstButBackColor.Green = R1.G;
-            FirstButBackColor.Blue = R1.B;
+            FirstButBackColor.Red = firstButBackground.R;
+            FirstButBackColor.Green = firstButBackground.G;
+            FirstButBackColor.Blue = firstButBackground.B;
 
-            FirstButFontColor.Red = R2.R;
-            FirstButFontColor.Green = R2.G;
-            FirstButFontColor.Blue = R2.B;
+            FirstButFontColor.Red = firstButForeground.R;
+            FirstButFontColor.Green = firstButForeground.G;
+            FirstButFontColor.Blue = firstButForeground.B;
 
-            SecondButBackColor.Red = R3.R;
-            SecondButBackColor.Green = R3.G;
-            SecondButBackColor.Blue = R3.B;
+            SecondButBackColor.Red = secondButBackground.R;
+            SecondButBackColor.Green = secondButBackground.G;
+            SecondButBackColor.Blue = secondButBackground.B;
 
-            SecondButFontColor.Red = R4.R;
-            SecondButFontColor.Green = R4.G;
-            SecondButFontColor.Blue = R4.B;
+            SecondButFontColor.Red = secondButForeground.R;
+            SecondButFontColor.Green = secondButForeground.G;
+            SecondButFontColor.Blue = secondButForeground.B;
 
             ePadLSActiveXLib.lsWidget TextWidget = new ePadLSActiveXLib.lsWidgetClass();
             ePadLSActiveXLib.lsWidget FirstButWidget = new ePadLSActiveXLib.lsWidgetClass();
@@ -2046,7 +2046,7 @@ namespace FinancialDemo
             string FilePath = Application.StartupPath + @"\Documents\Survey Results\" + strDate + @"\surveyresults.xml";
             try
             {
-                XmlDocument m_xmlDoc = new XmlDocument();
+                XmlDocument resultsDoc = new XmlDocument();
 
                 // Create the Xml Declaration, and append it to XML document
                 XmlTextWriter writer = new XmlTextWriter(FilePath, Encoding.UTF8);
@@ -2063,27 +2063,27 @@ namespace FinancialDemo
                 // file. The result is MyXML, containing SurveyQuestions, containing FirstQuestion,
                 // SecondQuestion and ThirdQuestion. Each of those carries the question text and
                 // the recorded answer as attributes.
-                m_xmlDoc.Load(FilePath);
-                XmlNode root = m_xmlDoc.DocumentElement;
+                resultsDoc.Load(FilePath);
+                XmlNode root = resultsDoc.DocumentElement;
 
-                XmlElement elSurveyQuestions = m_xmlDoc.CreateElement("SurveyQuestions");
-                XmlElement elFirstQuestion = m_xmlDoc.CreateElement("FirstQuestion");
+                XmlElement elSurveyQuestions = resultsDoc.CreateElement("SurveyQuestions");
+                XmlElement elFirstQuestion = resultsDoc.CreateElement("FirstQuestion");
 
                 root.AppendChild(elSurveyQuestions);
                 elSurveyQuestions.AppendChild(elFirstQuestion);
 
                 elFirstQuestion.SetAttribute("Question", firstSurveyQuestion);
                 elFirstQuestion.SetAttribute("Answer", userAnsweredFQ);
-                XmlElement elSecondQuestion = m_xmlDoc.CreateElement("SecondQuestion");
+                XmlElement elSecondQuestion = resultsDoc.CreateElement("SecondQuestion");
                 elSurveyQuestions.AppendChild(elSecondQuestion);
                 elSecondQuestion.SetAttribute("Question", secondSurveyQuestion);
                 elSecondQuestion.SetAttribute("Answer", userAnsweredSQ);
-                XmlElement elThirdQuestion = m_xmlDoc.CreateElement("ThirdQuestion");
+                XmlElement elThirdQuestion = resultsDoc.CreateElement("ThirdQuestion");
                 elSurveyQuestions.AppendChild(elThirdQuestion);
                 elThirdQuestion.SetAttribute("Question", thirdSurveyQuestion);
                 elThirdQuestion.SetAttribute("Answer", userAnsweredTQ);
 
-                m_xmlDoc.Save(FilePath);
+                resultsDoc.Save(FilePath);
             }
             catch (Exception err)
             {
