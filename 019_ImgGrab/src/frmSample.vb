@@ -177,7 +177,6 @@ Friend Class frmSample
         Dim objCmdSelect As OleDb.OleDbCommand
         Dim objCmdSave As OleDb.OleDbCommand
         Dim objDR As OleDbDataReader
-        Dim intReturnValue As Integer
         Dim sb As StringBuilder
         Dim blnIsNew As Boolean ' Flag that is true if we are adding a new record.
 
@@ -266,10 +265,8 @@ Friend Class frmSample
             objCmdSave.Parameters.AddWithValue("@Name", Trim(txtSignerName.Text))
 
         End If
-        intReturnValue = objCmdSave.ExecuteNonQuery()
-
         ' Zero rows affected is reported as a failure.
-        If intReturnValue < 1 Then
+        If objCmdSave.ExecuteNonQuery() < 1 Then
             If blnIsNew Then
                 MsgBox("User information could not be added due an error.", MsgBoxStyle.Information, "VeldaTix")
             Else
@@ -319,48 +316,30 @@ Friend Class frmSample
     End Sub
     'This control is if you want to disable text from being entered by the end user.
     Private Sub txtSignerName_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtSignerName.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
-
         ' The box is writable only between KeyDown and KeyUp.
         txtSignerName.ReadOnly = False
     End Sub
     Private Sub txtSignerName_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtSignerName.KeyUp
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
-
         txtSignerName.ReadOnly = True
     End Sub
     Private Sub txtSignerName_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles txtSignerName.MouseDown
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim x As Single = VB6.PixelsToTwipsX(eventArgs.X)
-        Dim y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
-
         ' Pressing a mouse button makes the box read-only until MouseUp.
         txtSignerName.ReadOnly = True
 
     End Sub
     Private Sub txtSignerName_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles txtSignerName.MouseUp
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim x As Single = VB6.PixelsToTwipsX(eventArgs.X)
-        Dim y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
-
         txtSignerName.ReadOnly = False
     End Sub
 
     Private Sub cmdStartSign_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdStartSign.Click
         'Start the signing process.
-        Dim strParam As String
         esCapture1.ClearSign()
         picSign.Refresh()
         picSign.Image = Nothing
         ' Passes the provider text up to and including its first space, so "Type1 USB" gives
         ' "Type1 " with the trailing space kept. If the text has no space, InStr returns 0 and Mid
         ' returns an empty string.
-        strParam = Mid(cmbProviders.Text, 1, InStr(cmbProviders.Text, " "))
-        esCapture1.setePadDevice(strParam)
+        esCapture1.setePadDevice(Mid(cmbProviders.Text, 1, InStr(cmbProviders.Text, " ")))
         esCapture1.SetSignerDetails(Trim(txtSignerName.Text), Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
         esCapture1.StartSign(eSign3.ButtonStyle.BT_OK_CANCEL_CLEAR, 0)
     End Sub
