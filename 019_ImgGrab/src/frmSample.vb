@@ -90,7 +90,7 @@ Friend Class frmSample
     End Sub
     Private Sub cmdFirst_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFirst.Click
         Dim strName As String
-        Dim strString As String
+        Dim strSignString As String
         Dim bytSignImg As Byte()
         intCurRecord = 0
         ' Each move clears and refills the DataSet so it picks up records saved since the last
@@ -101,14 +101,14 @@ Friend Class frmSample
         If myAccDataSet.Tables(0).Rows.Count > intCurRecord Then
             Clear_ALL()
             strName = myAccDataSet.Tables(0).Rows(intCurRecord)(0).ToString
-            strString = myAccDataSet.Tables(0).Rows(intCurRecord)(1).ToString
+            strSignString = myAccDataSet.Tables(0).Rows(intCurRecord)(1).ToString
             bytSignImg = CType(myAccDataSet.Tables(0).Rows(intCurRecord)(2), Byte())
-            DisplayDetails(strName, strString, bytSignImg)
+            DisplayDetails(strName, strSignString, bytSignImg)
         End If
     End Sub
     Private Sub cmdLast_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLast.Click
         Dim strName As String
-        Dim strString As String
+        Dim strSignString As String
         Dim bytSignImg As Byte()
         ' Load sets -1, and only First sets a real index. Last and Next do nothing until First has
         ' been pressed once, and Previous needs an index above 0.
@@ -121,15 +121,15 @@ Friend Class frmSample
             If myAccDataSet.Tables(0).Rows.Count > 0 Then
                 Clear_ALL()
                 strName = myAccDataSet.Tables(0).Rows(intCurRecord)(0).ToString
-                strString = myAccDataSet.Tables(0).Rows(intCurRecord)(1).ToString
+                strSignString = myAccDataSet.Tables(0).Rows(intCurRecord)(1).ToString
                 bytSignImg = CType(myAccDataSet.Tables(0).Rows(intCurRecord)(2), Byte())
-                DisplayDetails(strName, strString, bytSignImg)
+                DisplayDetails(strName, strSignString, bytSignImg)
             End If
         End If
     End Sub
     Private Sub cmdNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNext.Click
         Dim strName As String
-        Dim strString As String
+        Dim strSignString As String
         Dim bytSignImg As Byte()
         If Not intCurRecord = -1 Then
             'If it's not at end of table
@@ -141,9 +141,9 @@ Friend Class frmSample
                     If myAccDataSet.Tables(0).Rows.Count > intCurRecord Then
                         Clear_ALL()
                         strName = myAccDataSet.Tables(0).Rows(intCurRecord)(0).ToString
-                        strString = myAccDataSet.Tables(0).Rows(intCurRecord)(1).ToString
+                        strSignString = myAccDataSet.Tables(0).Rows(intCurRecord)(1).ToString
                         bytSignImg = CType(myAccDataSet.Tables(0).Rows(intCurRecord)(2), Byte())
-                        DisplayDetails(strName, strString, bytSignImg)
+                        DisplayDetails(strName, strSignString, bytSignImg)
                     End If
                 End If
             End If
@@ -151,7 +151,7 @@ Friend Class frmSample
     End Sub
     Private Sub cmdPrevious_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrevious.Click
         Dim strName As String
-        Dim strString As String
+        Dim strSignString As String
         Dim bytSignImg As Byte()
         'If it's not MOVE FIRST
         If intCurRecord > 0 Then
@@ -163,9 +163,9 @@ Friend Class frmSample
                 If myAccDataSet.Tables(0).Rows.Count > intCurRecord Then
                     Clear_ALL()
                     strName = myAccDataSet.Tables(0).Rows(intCurRecord)(0).ToString
-                    strString = myAccDataSet.Tables(0).Rows(intCurRecord)(1).ToString
+                    strSignString = myAccDataSet.Tables(0).Rows(intCurRecord)(1).ToString
                     bytSignImg = CType(myAccDataSet.Tables(0).Rows(intCurRecord)(2), Byte())
-                    DisplayDetails(strName, strString, bytSignImg)
+                    DisplayDetails(strName, strSignString, bytSignImg)
                 End If
             End If
         End If
@@ -352,8 +352,8 @@ Friend Class frmSample
         End If
     End Sub
     Private Sub frmSample_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim sp1, p1 As Short 'Stores ePad devices present in the system.
-        Dim sp2() As String 'Stores the type of devices available
+        Dim i, LastDevice As Short
+        Dim Devices() As String 'Stores the type of devices available
         intCurRecord = -1
         ' The database file must sit beside the executable and is opened with the ACE 12.0 OLE DB
         ' provider.
@@ -388,13 +388,13 @@ Friend Class frmSample
 		cmbImageType1.SelectedIndex = 1
         strSigImgPath = My.Application.Info.DirectoryPath & "\SignPic.jpeg"
 
-        sp2 = VB6.CopyArray(esCapture1.GetDevices()) 'Retrieves the available devices.
-        p1 = UBound(sp2)
-        For sp1 = 0 To p1
-            cmbProviders.Items.Add(sp2(sp1))
+        Devices = VB6.CopyArray(esCapture1.GetDevices()) 'Retrieves the available devices.
+        LastDevice = UBound(Devices)
+        For i = 0 To LastDevice
+            cmbProviders.Items.Add(Devices(i))
         Next
         ' UBound is -1 with no device; otherwise the first one is preselected.
-        If p1 >= 0 Then
+        If LastDevice >= 0 Then
             cmbProviders.SelectedIndex = 0
             'attach a tooltip for the selected ePad Type - Issue 11.
             ToolTip1.SetToolTip(cmbProviders, cmbProviders.Text)
