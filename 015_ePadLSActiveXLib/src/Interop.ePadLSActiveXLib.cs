@@ -58,37 +58,37 @@ namespace ePadLSActiveXLib {
         /// timestamp, sequence number. The call is dispatched by position, so reordering these
         /// would silently swap values.
         /// </summary>
-        public void FirePadData(int a, int b, int c, short d, int e, int f) {
+        public void FirePadData(int abs_x, int abs_y, int abs_z, short fTouch, int dwTimestamp, int dwSeqenceNum) {
             if ((this.m_FirePadDataDelegate != null)) {
-                this.m_FirePadDataDelegate(a, b, c, d, e, f);
+                this.m_FirePadDataDelegate(abs_x, abs_y, abs_z, fTouch, dwTimestamp, dwSeqenceNum);
                 return;
             }
         }
         
-        public void WidgetCheck(short a, bool b) {
+        public void WidgetCheck(short widgetID, bool Checked) {
             if ((this.m_WidgetCheckDelegate != null)) {
-                this.m_WidgetCheckDelegate(a, b);
+                this.m_WidgetCheckDelegate(widgetID, Checked);
                 return;
             }
         }
         
-        public void WidgetPress(short a) {
+        public void WidgetPress(short widgetID) {
             if ((this.m_WidgetPressDelegate != null)) {
-                this.m_WidgetPressDelegate(a);
+                this.m_WidgetPressDelegate(widgetID);
                 return;
             }
         }
         
-        public void KeyboardOutput(string a, bool b) {
+        public void KeyboardOutput(string Output, bool OutputAccepted) {
             if ((this.m_KeyboardOutputDelegate != null)) {
-                this.m_KeyboardOutputDelegate(a, b);
+                this.m_KeyboardOutputDelegate(Output, OutputAccepted);
                 return;
             }
         }
         
-        public void PinpadOutput(string a, bool b) {
+        public void PinpadOutput(string Output, bool OutputAccepted) {
             if ((this.m_PinpadOutputDelegate != null)) {
-                this.m_PinpadOutputDelegate(a, b);
+                this.m_PinpadOutputDelegate(Output, OutputAccepted);
                 return;
             }
         }
