@@ -24,10 +24,9 @@ namespace ePadLSActiveXLib
         /// Runs only under the lock, from an add accessor, while no connection point is held.
         /// </summary>
         private void Init() {
-            global::System.Runtime.InteropServices.ComTypes.IConnectionPoint pLocalConnectionPoint = null;
             // Identifies the outgoing event interface whose connection point is looked up on the
             // container.
-            global::System.Guid g = new global::System.Guid(new byte[] {
+            global::System.Guid eventsInterfaceId = new global::System.Guid(new byte[] {
                         221,
                         56,
                         67,
@@ -45,8 +44,7 @@ namespace ePadLSActiveXLib
                         105,
                         103});
             // The lookup happens on the first add, not in the constructor.
-            m_ConnectionPointContainer.FindConnectionPoint(ref g, out pLocalConnectionPoint);
-            this.m_ConnectionPoint = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pLocalConnectionPoint));
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out this.m_ConnectionPoint);
             // Each Init starts a new list, so sinks from an earlier, released connection never
             // carry over.
             this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();
